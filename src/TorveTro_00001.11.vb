@@ -1,7 +1,7 @@
 Imports System.Management
 Imports System.Security.Cryptography
 Imports System.IO
-Imports TorveTro_AutoKey
+Imports TorveTro.TorveTro_AutoKey
 
 Partial Public Class TorveTro_00001
     Inherits System.Windows.Forms.Form

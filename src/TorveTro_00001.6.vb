@@ -167,11 +167,11 @@ Partial Public Class TorveTro_00001
             GuiSetStart_MaschinenEinsatz()
 
             '--- SortedList mit Schemainformationen füllen, diese bestimmen die Formatierung im DGV
-            TorveTro.myData.functions.Load_DGV_Schema(mySL_DataDefinition, "maschine", myDS_List, myDS_Data)
-            TorveTro.myData.functions.Load_DGV_Schema(mySL_DataDefinition, "produkt", myDS_List, myDS_Data)
-            TorveTro.myData.functions.Load_DGV_Schema(mySL_DataDefinition, "kontakt", myDS_List, myDS_Data)
-            TorveTro.myData.functions.Load_DGV_Schema(mySL_DataDefinition, "lagereingang", myDS_List, myDS_Data)
-            TorveTro.myData.functions.Load_DGV_Schema(mySL_DataDefinition, "maschineneinsatz", myDS_List, myDS_Data)
+            TorveTro.myData.functions.Load_DGV_Schema(mySL_DataDefinition, "maschine", myDS_List, myDS_Data, DataGridView_Maschinen)
+            TorveTro.myData.functions.Load_DGV_Schema(mySL_DataDefinition, "produkt", myDS_List, myDS_Data, DataGridView_Produkt)
+            TorveTro.myData.functions.Load_DGV_Schema(mySL_DataDefinition, "kontakt", myDS_List, myDS_Data, DataGridView_Kontakt)
+            TorveTro.myData.functions.Load_DGV_Schema(mySL_DataDefinition, "lagereingang", myDS_List, myDS_Data, DataGridView_Lagereingang)
+            TorveTro.myData.functions.Load_DGV_Schema(mySL_DataDefinition, "maschineneinsatz", myDS_List, myDS_Data, DataGridView_MaschinenEinsatz)
 
             '--- neu für BriteLor-Version
             GuiSetStart_Allgemein()

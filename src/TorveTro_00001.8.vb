@@ -264,7 +264,7 @@ Partial Public Class TorveTro_00001
 
 
                 Dim myErrorString As String = String.Empty
-                Dim myValues As String() = Nothing
+                Dim myValues As String = Nothing
                 Dim myDateValueString As String = String.Empty
                 ' The issue date is converted into the string form that the key file expects
                 ' before it is handed to the key tool.

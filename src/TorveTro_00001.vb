@@ -3,7 +3,7 @@ Imports System.Data.OleDb
 Imports System.Environment
 Imports System.Math
 Imports System.Management
-Imports myConn
+Imports TorveTro.myConn
 Imports myErrorHandling
 Imports Microsoft.Win32
 

@@ -12,7 +12,7 @@ Public Class TorveTro_00004
             '   ---------------------------------------------------
             If Me.CheckBox_Lizenzvereinbarung.Checked = False Then
                 MsgBox("Sie müssen mit den Lizenzvereinbarungen einverstanden sein, um die Anwendung nutzen zu können." & vbCrLf & vbCrLf & _
-                       "Bitte beachten Sie das entsprechende Häkchen.", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, _
+                       "Bitte beachten Sie das entsprechende Häkchen.", MsgBoxStyle.Information Or MsgBoxStyle.OkOnly, _
                        "Hinweis zur Anmeldung")
                 ' The dialog stays open with no result, so the user can tick the box and retry.
                 Exit Sub

@@ -1,4 +1,4 @@
-Imports TalviRio_ServerMessage
+Imports TorveTro.TalviRio_ServerMessage
 
 
 Partial Public Class TorveTro_00026

@@ -4,8 +4,8 @@ Imports TorveTro.myData
 ''' double-clicking a column header.
 ''' </summary>
 Public Class TorveTro_00028
-	Private xDialogTitle As String = "Import Maschinen"
-	Private xDataTableKey As String = "maschine"
+	Protected xDialogTitle As String = "Import Maschinen"
+	Protected xDataTableKey As String = "maschine"
 	Private xDS_Data As DataSet
 	Private xColKeys As New SortedList(Of String, String)
 	Private xColKeys_ImportZuordnung As New SortedList(Of String, Integer)
@@ -156,7 +156,7 @@ Public Class TorveTro_00028
 		xDS_Data = yDS_Data
 	End Sub
 
-	Private Sub LoadSynonyms(ByRef ySynonyms As SortedList(Of String, String))
+	Protected Overridable Sub LoadSynonyms(ByRef ySynonyms As SortedList(Of String, String))
 		Try
 			With ySynonyms
 				.Clear()
@@ -186,7 +186,7 @@ Public Class TorveTro_00028
 		End Try
 	End Sub
 
-	Private Sub LoadRequiredColumns(ByRef yRequiredColumns As SortedList(Of String, String))
+	Protected Overridable Sub LoadRequiredColumns(ByRef yRequiredColumns As SortedList(Of String, String))
 		Try
 			With yRequiredColumns
 				.Clear()
@@ -197,7 +197,7 @@ Public Class TorveTro_00028
 		End Try
 	End Sub
 
-	Private Sub LoadUniqueColumns(ByRef yUniqueColumns As SortedList(Of String, String))
+	Protected Overridable Sub LoadUniqueColumns(ByRef yUniqueColumns As SortedList(Of String, String))
 		Try
 			With yUniqueColumns
 				.Clear()

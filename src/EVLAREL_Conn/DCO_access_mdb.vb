@@ -326,7 +326,7 @@ Namespace EVLAREL_Conn
         ''' <param name="OverrideOldEntries"></param>
         ''' <returns></returns>
         ''' <remarks></remarks>
-        Friend Function SaveFarm(ByRef ySL_DTD As SortedList(Of String, EVLAREL_Data.DataTableDefinition), _
+        Friend Overloads Function SaveFarm(ByRef ySL_DTD As SortedList(Of String, EVLAREL_Data.DataTableDefinition), _
                                  ByRef myDS_Data As Data.DataSet,
                                  ByRef myDTD_List As SortedList(Of String, EVLAREL_Data.DataTableDefinition),
                                  ByRef ySqlParamColl As EVLAREL_SQL.SqlParamColl,
@@ -354,7 +354,7 @@ Namespace EVLAREL_Conn
         ''' <param name="OverrideOldEntries"></param>
         ''' <returns></returns>
         ''' <remarks></remarks>
-        Friend Function SaveFarm(ByRef yDataTableDefinition As EVLAREL_Data.DataTableDefinition, ByRef myDS_Data As Data.DataSet, ByRef mySqlParamColl As EVLAREL_SQL.SqlParamColl, ByRef yErrorMessage As String, ByRef yAnzahlErrors As Integer, Optional ByVal OverrideOldEntries As Boolean = True) As Boolean
+        Friend Overloads Function SaveFarm(ByRef yDataTableDefinition As EVLAREL_Data.DataTableDefinition, ByRef myDS_Data As Data.DataSet, ByRef mySqlParamColl As EVLAREL_SQL.SqlParamColl, ByRef yErrorMessage As String, ByRef yAnzahlErrors As Integer, Optional ByVal OverrideOldEntries As Boolean = True) As Boolean
 
             Dim xReturn As Boolean = False
 

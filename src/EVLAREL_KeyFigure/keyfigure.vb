@@ -833,8 +833,8 @@ Namespace EVLAREL_KeyFigure
                         ByVal yDataTypeName As String, _
                         ByVal yDefinition As String, _
                         ByRef yKeyfigureAdapterBewertung As keyfigureAdapterBewertung, _
-                        ByRef yKeyfigureAdapterGUI As keyfigureAdapterGUI, _
-                        ByRef yKeyfigureAdapterSupport As keyfigureAdapterSupport)
+                        Optional ByRef yKeyfigureAdapterGUI As keyfigureAdapterGUI = Nothing, _
+                        Optional ByRef yKeyfigureAdapterSupport As keyfigureAdapterSupport = Nothing)
 
             ' Fields are assigned before the Try, so key, name, unit, type and definition are set
             ' even if creating an adapter fails.
@@ -1253,7 +1253,7 @@ Namespace EVLAREL_KeyFigure
         Friend Shared Sub GetBeschreibung_ToDGV_Add_And_Format_DataGridViewRow(ByVal yParameter As String, _
                                                                         ByVal yDetail As Object, _
                                                                         ByRef yDGV As DataGridView, _
-                                                                        ByVal yHeaderRow As Boolean _
+                                                                        Optional ByVal yHeaderRow As Boolean = False _
                                                                         )
 
             Dim myDetailInhalt As String

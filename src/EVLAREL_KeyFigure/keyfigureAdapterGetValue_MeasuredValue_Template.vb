@@ -84,8 +84,8 @@ Friend Class keyfigureAdapterGetValue_MeasuredValue_Template
                    ByVal yParameterKeyColumnName As String, _
                    ByVal yAggregationWerteVerrechnung As String, _
                    ByVal yKeyFigureConstraintList As keyfigureConstraintList, _
-                   ByRef yParameterCalculationFormula As keyfigure_measured_DataRowCalculationFormula, _
-                   ByRef yDataRowFunction As keyfigure_measured_DataRowFunction)
+                   Optional ByRef yParameterCalculationFormula As keyfigure_measured_DataRowCalculationFormula = Nothing, _
+                   Optional ByRef yDataRowFunction As keyfigure_measured_DataRowFunction = Nothing)
 
         ' No argument is checked. A Nothing constraint list, formula or function is treated later
         ' as "not configured".

@@ -523,7 +523,7 @@ Namespace EVLAREL_Math
                 Dim vMedianNumber0 As Long
                 Dim vMedianNumber1 As Long
 
-                NumericArray = BubbleSortArray(NumericArray, yFehlerbericht) 'sort the array (it will be from smallest to largest)
+                NumericArray = functions.BubbleSortArray(NumericArray, yFehlerbericht) 'sort the array (it will be from smallest to largest)
 
                 If Not IsArray(NumericArray) Then ' if not an array
                     ' Err.Raise throws, so the number and message reach the report through the
@@ -629,7 +629,7 @@ Namespace EVLAREL_Math
                 Dim x As Long
                 Dim vQuartil_unteres As Double
 
-                NumericArray = BubbleSortArray(NumericArray, yFehlerbericht) 'sort the array (it will be from smallest to largest)
+                NumericArray = functions.BubbleSortArray(NumericArray, yFehlerbericht) 'sort the array (it will be from smallest to largest)
 
                 If Not IsArray(NumericArray) Then ' if not an array
                     Err.Raise(30000, , "Invalid Data Passed to function") ' raise an error
@@ -722,7 +722,7 @@ Namespace EVLAREL_Math
                 Dim x As Long
                 Dim vQuartil_oberes As Double
 
-                NumericArray = BubbleSortArray(NumericArray, yFehlerbericht) 'sort the array (it will be from smallest to largest)
+                NumericArray = functions.BubbleSortArray(NumericArray, yFehlerbericht) 'sort the array (it will be from smallest to largest)
 
                 If Not IsArray(NumericArray) Then ' if not an array
                     Err.Raise(30000, , "Invalid Data Passed to function") ' raise an error

@@ -535,7 +535,7 @@ Namespace EVLAREL_Module
                     Dim xSL_FarmKeys As New SortedList(Of String, String)
                     ' The full farm list is reloaded for every filter. Each filter is tested
                     ' against every farm the helper returns.
-                    functions.Get_FarmKeys(xSL_FarmKeys, Me, xCount)
+                    EVLAREL_Farm.functions.Get_FarmKeys(xSL_FarmKeys, Me, xCount)
                     Dim xCalcDetails As New keyfigure_CalculationDetails(False, True, True, True, False, False, String.Empty)
                     Dim xCalcConstraints As New keyfigureConstraintList
                     For Each xFarmKey As String In xSL_FarmKeys.Keys
@@ -634,7 +634,7 @@ Namespace EVLAREL_Module
             Try
                 Dim xSL_FarmKeys As New SortedList(Of String, String)
                 Dim xCount As Integer = 0
-                functions.Get_FarmKeys(xSL_FarmKeys, Me, xCount)
+                EVLAREL_Farm.functions.Get_FarmKeys(xSL_FarmKeys, Me, xCount)
                 Dim xCalcDetails As New keyfigure_CalculationDetails(False, True, True, True, False, False, String.Empty)
                 Dim xCalcConstraints As New keyfigureConstraintList
                 Dim xDataTable As New DataTable
@@ -1198,18 +1198,18 @@ Namespace EVLAREL_Module
                     Dim yRowCount As Integer = 0
                     Dim yCb_nurAktiveMandanten As Boolean = True
                     If (yDGV_GroupHasFarm.Columns.Count = 0) Then
-                        functions.Load_DGV_FarmList_Schema(yDGV_GroupHasFarm, yCb_nurAktiveMandanten)
+                        EVLAREL_Farm.functions.Load_DGV_FarmList_Schema(yDGV_GroupHasFarm, yCb_nurAktiveMandanten)
                     End If
-                    functions.Load_DGV_FarmList_GroupHasFarm(yDGV_GroupHasFarm, Me.GetDataConnection_MDB, Me.GetCurrentUser.GetMandantenEinschraenkung, yRowCount, yCb_nurAktiveMandanten, yGroupId)
+                    EVLAREL_Farm.functions.Load_DGV_FarmList_GroupHasFarm(yDGV_GroupHasFarm, Me.GetDataConnection_MDB, Me.GetCurrentUser.GetMandantenEinschraenkung, yRowCount, yCb_nurAktiveMandanten, yGroupId)
                 End If
 
                 If Not (yDGV_GroupHasFarm_NOT Is Nothing) Then
                     Dim yRowCount_NOT As Integer = 0
                     Dim yCb_nurAktiveMandanten_NOT As Boolean = True
                     If (yDGV_GroupHasFarm_NOT.Columns.Count = 0) Then
-                        functions.Load_DGV_FarmList_Schema(yDGV_GroupHasFarm_NOT, yCb_nurAktiveMandanten_NOT)
+                        EVLAREL_Farm.functions.Load_DGV_FarmList_Schema(yDGV_GroupHasFarm_NOT, yCb_nurAktiveMandanten_NOT)
                     End If
-                    functions.Load_DGV_FarmList_GroupHasFarm_NOT(yDGV_GroupHasFarm_NOT, Me.GetDataConnection_MDB, Me.GetCurrentUser.GetMandantenEinschraenkung, yRowCount_NOT, yCb_nurAktiveMandanten_NOT, yGroupId)
+                    EVLAREL_Farm.functions.Load_DGV_FarmList_GroupHasFarm_NOT(yDGV_GroupHasFarm_NOT, Me.GetDataConnection_MDB, Me.GetCurrentUser.GetMandantenEinschraenkung, yRowCount_NOT, yCb_nurAktiveMandanten_NOT, yGroupId)
                 End If
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
