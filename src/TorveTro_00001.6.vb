@@ -134,7 +134,7 @@ Partial Public Class TorveTro_00001
 
                 If r.Table.Columns.Contains("name_bel") Then
                     If Not r.IsNull("name_bel") Then
-                        myErntemassnahme_Date = CDate(r.Item("name_bel").ToString)
+                        myErntemassnahme_Name = r.Item("name_bel").ToString
                     Else
                         MsgBox("Fehler beim Lesen der Massnahmen-Bezeichnung. Abbruch!", MsgBoxStyle.Exclamation, "Achtung")
                     End If
@@ -365,6 +365,24 @@ Partial Public Class TorveTro_00001
     End Sub
 
     Private Sub Eventhandler_ToolStripMenuItem_XML_Folgejahr_Click(sender As Object, e As EventArgs)
+        Try
+            ' The start date of the following business year is asked first; then the measure is
+            ' set up as a new one that keeps the master data, and saved under that date.
+            Dim xFrmDatum As New TorveTro_00005
+            Dim xErntemassnahme_ID As Integer = myErntemassnahme_ID
+            If xFrmDatum.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                Eventhandler_ToolStripButton_Mandant_NeueMassnahme_StammdatenUebernehmen_Click(sender, e)
+                ' Cancel in the measure dialog keeps the old ID; then nothing is saved.
+                If myErntemassnahme_ID <> xErntemassnahme_ID Then
+                    myErntemassnahme_Date = xFrmDatum.MonthCalendar1.SelectionStart
+                    SaveData_Load_DataSet_by_GUI()
+                    CType(myDataConn_XML, DCO_xmlfile).SaveFarm(myDS_Data, myWorkingPathData & System.IO.Path.DirectorySeparatorChar, GetFileName_Data(myMandantNummer, myErntemassnahme_Date))
+                End If
+            End If
+            xFrmDatum.Dispose()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
+        End Try
     End Sub
     Private Sub Eventhandler_ToolStripMenuItem_MDB_Daten_Folgejahr_Speichern_Click(sender As Object, e As EventArgs)
     End Sub

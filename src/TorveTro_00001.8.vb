@@ -44,7 +44,7 @@ Partial Public Class TorveTro_00001
 #End Region
 
 #Region "Datasets for Tables loaded from BriteLor-IXSATRA-Database"
-    Private xDS_Data As New DataSet
+    Private xDS_Data As New DataSet(TorveTro_data.myDataSetKeys.BriteLor_BEL)
     Private xDS_List As New DataSet
     Private xDS_Help As New DataSet
 #End Region

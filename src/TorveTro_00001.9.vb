@@ -262,6 +262,8 @@ Partial Public Class TorveTro_00001
                 ' the primary key list with it.
                 .Add_DataValueObject("idfarm", New myData.DVO_SqlParam(TableName, 1, "fkfarm", GetType(String), GetType(String), True, False, "0"), True)
                 .Add_DataValueObject("id_bel", New myData.DVO_SqlParam(TableName, 2, "id_bel", GetType(String), GetType(Integer), True, False, "0"), True)
+                .Add_DataValueObject("date_bel", New myData.DVO_SqlParam(TableName, 3, "date_bel", GetType(String), GetType(String), False, False, "0"), True)
+                .Add_DataValueObject("name_bel", New myData.DVO_SqlParam(TableName, 4, "name_bel", GetType(String), GetType(String), False, False, "0"), True)
                 ' The fields of this table are bound to single form controls: text boxes, two
                 ' radio buttons and a check box. The table has no grid, so each farm edits exactly
                 ' one record here.

@@ -10,6 +10,7 @@ Friend Class DialogWatcher
 
     Private WithEvents xTimer As New Timer With {.Interval = 100}
     Private ReadOnly xHandler As Func(Of Form, Boolean)
+    Private ReadOnly xSeen As New HashSet(Of Form)
     Friend ReadOnly Messages As New List(Of String)
 
     Friend Sub New(Optional ByVal yHandler As Func(Of Form, Boolean) = Nothing)
@@ -19,13 +20,16 @@ Friend Class DialogWatcher
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs) Handles xTimer.Tick
         For Each xForm As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not xForm.Modal OrElse xForm.Tag Is Me Then Continue For
-            xForm.Tag = Me
-            Dim xText As String = MessageText(xForm)
-            If xText IsNot Nothing Then Messages.Add(xText)
-            If xHandler IsNot Nothing AndAlso xHandler(xForm) Then Continue For
-            If xText IsNot Nothing Then Answer(xForm, DialogResult.OK)
+            If xForm.Modal AndAlso xSeen.Add(xForm) Then xForm.BeginInvoke(New Action(Sub() Handle(xForm)))
         Next
+    End Sub
+
+    ' Runs after the tick has returned, so that a dialog which the answer opens is answered too.
+    Private Sub Handle(ByVal yForm As Form)
+        Dim xText As String = MessageText(yForm)
+        If xText IsNot Nothing Then Messages.Add(xText)
+        If xHandler IsNot Nothing AndAlso xHandler(yForm) Then Return
+        If xText IsNot Nothing Then Answer(yForm, DialogResult.OK)
     End Sub
 
     ''' <summary>The text of a message box, or Nothing for any other form.</summary>

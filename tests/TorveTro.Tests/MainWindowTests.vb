@@ -1,0 +1,122 @@
+Imports System.IO
+
+Public Class MainWindowTests
+
+    ''' <summary>Answers the new-measure dialog: farm 4711, the proposed number or 3, "Ernte", 24.08.2015.</summary>
+    Friend Shared Function AnswerMeasure(ByVal yForm As Form) As Boolean
+        Dim xDialog As TorveTro_00009 = TryCast(yForm, TorveTro_00009)
+        If xDialog Is Nothing Then Return False
+        xDialog.TextBox_Betriebsname.Text = "4711"
+        If xDialog.TextBox_Massnahmen_Nr.Text = "0" Then xDialog.TextBox_Massnahmen_Nr.Text = "3"
+        xDialog.TextBox_Massnahmen_Name.Text = "Ernte"
+        xDialog.DateTimePicker_Massnahme_Datum.Value = #8/24/2015#
+        xDialog.ToolStripButton_OK.PerformClick()
+        Return True
+    End Function
+
+    ''' <summary>The main window after its Load, with a new measure set up through its button.</summary>
+    Friend Shared Function StartWithNewMeasure() As TorveTro_00001
+        Dim xForm As New TorveTro_00001()
+        Using xWatcher As New DialogWatcher(Function(f) AnswerMeasure(f) OrElse DialogWatcher.Answer(f, DialogResult.No))
+            xForm.Show()
+            xForm.ToolStripSplitButton_Mandant_NeueMassnahme.PerformButtonClick()
+        End Using
+        Return xForm
+    End Function
+
+    ''' <summary>Adds a row through the tab's Neu button and writes the values into its cells.</summary>
+    Friend Shared Function NewRow(ByVal yNeu As ToolStripButton, ByVal yGrid As DataGridView, ParamArray yValues() As String) As DataGridViewRow
+        yNeu.PerformClick()
+        Dim xRow As DataGridViewRow = yGrid.Rows(yGrid.Rows.Count - 1)
+        For i As Integer = 0 To yValues.Length - 1 Step 2
+            xRow.Cells(yGrid.Name & "_" & yValues(i)).Value = yValues(i + 1)
+        Next
+        Return xRow
+    End Function
+
+    Friend Shared Function Cell(ByVal yGrid As DataGridView, ByVal yRow As Integer, ByVal yKey As String) As String
+        Return Convert.ToString(yGrid.Rows(yRow).Cells(yGrid.Name & "_" & yKey).Value)
+    End Function
+
+    Friend Shared Function TempFile(ByVal yExtension As String) As String
+        Return Path.Combine(Path.GetTempPath(), "tt_" & Guid.NewGuid().ToString("N") & yExtension)
+    End Function
+
+    ''' <summary>Saves the farm through the save button into yFile.</summary>
+    Friend Shared Sub SaveAs(ByVal yForm As TorveTro_00001, ByVal yFile As String)
+        Using xWatcher As New DialogWatcher(Function(f) DialogWatcher.ChooseFile(f, yFile) OrElse DialogWatcher.Answer(f, DialogResult.Yes))
+            yForm.ToolStripSplitButton_Speichern_XML.PerformButtonClick()
+        End Using
+    End Sub
+
+    ''' <summary>A new main window that opened yFile through its open button.</summary>
+    Friend Shared Function Open(ByVal yFile As String) As TorveTro_00001
+        Dim xForm As New TorveTro_00001()
+        Using xWatcher As New DialogWatcher(Function(f) DialogWatcher.ChooseFile(f, yFile))
+            xForm.Show()
+            xForm.ToolStripSplitButton_Laden_XML.PerformClick()
+            Assert.Empty(xWatcher.Messages)
+        End Using
+        Return xForm
+    End Function
+
+    <Fact>
+    Public Sub SaveThenOpenGivesBackEveryTab()
+        Dim xFile As String = TempFile(".britelor")
+        Dim xForm As TorveTro_00001 = StartWithNewMeasure()
+        xForm.TextBox_Allgemein_Kontakt_Firma.Text = "Hof Beispiel"
+        xForm.TextBox_Ergaenzungsdaten_DieselKraftstoff.Text = "1,25"
+        xForm.TextBox_90001.Text = "16"
+        NewRow(xForm.ToolStripButton_Tab_Produkt_Neu, xForm.DataGridView_Produkt, "bezeichnung", "Mais")
+        NewRow(xForm.ToolStripButton_Tab_Kontakt_Neu, xForm.DataGridView_Kontakt, "bezeichnung", "Huber")
+        NewRow(xForm.ToolStripButton_Tab_Maschinen_Neu, xForm.DataGridView_Maschinen, "bezeichnung", "Häcksler")
+        NewRow(xForm.ToolStripButton_Tab_Lagereingang_Neu, xForm.DataGridView_Lagereingang, "lfdnr", "17", "brutto", "30", "tara", "12")
+        NewRow(xForm.ToolStripButton_Tab_MaschinenEinsatz_Neu, xForm.DataGridView_MaschinenEinsatz, "anmerkung", "Schicht 1")
+        SaveAs(xForm, xFile)
+        xForm.Close()
+        Assert.Equal("LfLBEL", Xml.Linq.XDocument.Load(xFile).Root.Name.LocalName)
+
+        Dim xOpened As TorveTro_00001 = Open(xFile)
+        Assert.Equal("4711", xOpened.TextBox_Header_Mandantennummer.Text)
+        Assert.Equal("3", xOpened.TextBox_Header_Erntemassnahme_ID.Text)
+        Assert.Equal("Ernte", xOpened.TextBox_Header_Erntemassnahme_Name.Text)
+        Assert.Equal(#8/24/2015#, xOpened.DateTimePicker_Erntemassnahme_Startdatum.Value.Date)
+        Assert.Equal("Hof Beispiel", xOpened.TextBox_Allgemein_Kontakt_Firma.Text)
+        Assert.Equal("1,25", xOpened.TextBox_Ergaenzungsdaten_DieselKraftstoff.Text)
+        Assert.Equal("16", xOpened.TextBox_90001.Text)
+        Assert.Equal("Mais", Cell(xOpened.DataGridView_Produkt, 0, "bezeichnung"))
+        Assert.Equal("Huber", Cell(xOpened.DataGridView_Kontakt, 0, "bezeichnung"))
+        Assert.Equal("Häcksler", Cell(xOpened.DataGridView_Maschinen, 0, "bezeichnung"))
+        Assert.Equal("17", Cell(xOpened.DataGridView_Lagereingang, 0, "lfdnr"))
+        Assert.Equal("Schicht 1", Cell(xOpened.DataGridView_MaschinenEinsatz, 0, "anmerkung"))
+        xOpened.Close()
+    End Sub
+
+    <Fact>
+    Public Sub FollowingYearKeepsMasterDataAndSavesUnderTheNewDate()
+        Dim xForm As TorveTro_00001 = StartWithNewMeasure()
+        NewRow(xForm.ToolStripButton_Tab_Produkt_Neu, xForm.DataGridView_Produkt, "bezeichnung", "Mais")
+        NewRow(xForm.ToolStripButton_Tab_Lagereingang_Neu, xForm.DataGridView_Lagereingang, "lfdnr", "17")
+        Dim xDaten As String = Path.Combine(Application.StartupPath, "Daten")
+        Directory.CreateDirectory(xDaten)
+        Dim xFile As String = Path.Combine(xDaten, "LfLBEL_4711_20160901.britelor")
+        File.Delete(xFile)
+        Using xWatcher As New DialogWatcher(Function(f)
+                                                Dim xDatum As TorveTro_00005 = TryCast(f, TorveTro_00005)
+                                                If xDatum Is Nothing Then Return AnswerMeasure(f) OrElse DialogWatcher.ChooseFile(f, TempFile(".britelor")) OrElse DialogWatcher.Answer(f, DialogResult.Yes)
+                                                xDatum.MonthCalendar1.SetDate(#9/1/2016#)
+                                                xDatum.Button_Uebernehmen.PerformClick()
+                                                Return True
+                                            End Function)
+            xForm.ToolStripMenuItem_XML_Folgejahr.PerformClick()
+        End Using
+        xForm.Close()
+        Dim xOpened As TorveTro_00001 = Open(xFile)
+        Assert.Equal("4", xOpened.TextBox_Header_Erntemassnahme_ID.Text)
+        Assert.Equal(#9/1/2016#, xOpened.DateTimePicker_Erntemassnahme_Startdatum.Value.Date)
+        Assert.Equal("Mais", Cell(xOpened.DataGridView_Produkt, 0, "bezeichnung"))
+        Assert.Equal(0, xOpened.DataGridView_Lagereingang.Rows.Count)
+        xOpened.Close()
+    End Sub
+
+End Class
