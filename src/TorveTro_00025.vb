@@ -79,12 +79,12 @@ Public Class TorveTro_00025
             AddHandler ToolStripButton_SchluesselSpeichern.Click, AddressOf Me.Eventhandler_ToolStripButton_SchluesselSpeichern_Click
             AddHandler Button_Verschiebe_nachunten.Click, AddressOf Me.Eventhandler_Button_Verschiebe_nachunten_Click
             AddHandler Button_Verschiebe_nachoben.Click, AddressOf Me.Eventhandler_Button_Verschiebe_nachoben_Click
-            AddHandler DataGridView_Codierung.CellValueChanged, AddressOf Me.Eventhandler_DataGridView_Codierung_CellValueChanged
             AddHandler DataGridView_Codierung.DataError, AddressOf Me.Eventhandler_DataGridView_Codierung_DataError
 
             ' The grid is filled from the list built in the constructor, so the list has to exist
             ' before Load runs.
             Me.LoadDGV_KeyMembers(Me.DataGridView_Codierung, Me.GetKeys_AutoKeyMember)
+            AddHandler DataGridView_Codierung.CellValueChanged, AddressOf Me.Eventhandler_DataGridView_Codierung_CellValueChanged
 
             Me.GUI_ShowIndividualKey(Me.GetKeys_AutoKeyMember)
 

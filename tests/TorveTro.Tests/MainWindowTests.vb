@@ -89,6 +89,11 @@ Public Class MainWindowTests
         Assert.Equal("Häcksler", Cell(xOpened.DataGridView_Maschinen, 0, "bezeichnung"))
         Assert.Equal("17", Cell(xOpened.DataGridView_Lagereingang, 0, "lfdnr"))
         Assert.Equal("Schicht 1", Cell(xOpened.DataGridView_MaschinenEinsatz, 0, "anmerkung"))
+        Using xWatcher As New DialogWatcher(Function(f) AnswerMeasure(f) OrElse DialogWatcher.Answer(f, DialogResult.No))
+            xOpened.ToolStripSplitButton_Mandant_NeueMassnahme.PerformButtonClick()
+        End Using
+        Assert.Equal(0, xOpened.DataGridView_Produkt.Rows.Count + xOpened.DataGridView_Lagereingang.Rows.Count)
+        Assert.Equal("", xOpened.TextBox_Allgemein_Kontakt_Firma.Text)
         xOpened.Close()
     End Sub
 
@@ -117,6 +122,107 @@ Public Class MainWindowTests
         Assert.Equal("Mais", Cell(xOpened.DataGridView_Produkt, 0, "bezeichnung"))
         Assert.Equal(0, xOpened.DataGridView_Lagereingang.Rows.Count)
         xOpened.Close()
+    End Sub
+
+    Friend Shared Sub Raise(ByVal yControl As Control, ByVal yOnEvent As String, ByVal yArgs As EventArgs)
+        GetType(Control).GetMethod(yOnEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(yControl, {yArgs})
+    End Sub
+
+    <Fact>
+    Public Sub RadioNumberCodingAssignsWeighingSlipsFromTheirAutokey()
+        Dim xForm As TorveTro_00001 = StartWithNewMeasure()
+        NewRow(xForm.ToolStripButton_Tab_Kontakt_Neu, xForm.DataGridView_Kontakt, "bezeichnung", "Huber", "autokey", "7")
+        NewRow(xForm.ToolStripButton_Tab_Maschinen_Neu, xForm.DataGridView_Maschinen, "bezeichnung", "Häcksler", "autokey", "3")
+        Raise(xForm.TabPage_Lieferant_Mitarbeiter, "OnLeave", EventArgs.Empty)
+        Raise(xForm.TabPage_Maschinen, "OnLeave", EventArgs.Empty)
+        Using xWatcher As New DialogWatcher(Function(f)
+                                                Dim xCodierung As TorveTro_00025 = TryCast(f, TorveTro_00025)
+                                                If xCodierung Is Nothing Then Return False
+                                                xCodierung.ToolStripButton_SchluesselSpeichern.PerformClick()
+                                                xCodierung.ToolStripButton_Exit.PerformClick()
+                                                Return True
+                                            End Function)
+            xForm.ToolStripMenuItem_Codierung_Definition.PerformClick()
+            Assert.Equal({"Schlüssel erfolgreich gespeichert.."}, xWatcher.Messages)
+        End Using
+        Dim xSlip As DataGridViewRow = NewRow(xForm.ToolStripButton_Tab_Lagereingang_Neu, xForm.DataGridView_Lagereingang, "autokey", "0703")
+        Using xWatcher As New DialogWatcher()
+            xForm.ToolStripMenuItem_Codierung_WS_Zuordnen.PerformClick()
+            Assert.Contains("Es wurden 2 Einträge neu zugeordnet.", xWatcher.Messages.Single())
+        End Using
+        Assert.Equal("1", Cell(xForm.DataGridView_Lagereingang, 0, "fklieferant"))
+        Assert.Equal("1", Cell(xForm.DataGridView_Lagereingang, 0, "fkfahrzeug"))
+        xForm.ToolStripMenuItem_Ansicht_FunkNrAnzeigen.PerformClick()
+        Assert.Equal(xForm.ToolStripMenuItem_Ansicht_FunkNrAnzeigen.Checked, xForm.DataGridView_Lagereingang.Columns("DataGridView_Lagereingang_autokey").Visible)
+        xForm.ToolStripMenuItem_Ansicht_FunkNrAnzeigen.PerformClick()
+        Assert.Equal(xForm.ToolStripMenuItem_Ansicht_FunkNrAnzeigen.Checked, xForm.DataGridView_Lagereingang.Columns("DataGridView_Lagereingang_autokey").Visible)
+        xForm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub NetWeightIsBruttoLessTaraWhereNoNettoStands()
+        Dim xForm As TorveTro_00001 = StartWithNewMeasure()
+        NewRow(xForm.ToolStripButton_Tab_Lagereingang_Neu, xForm.DataGridView_Lagereingang, "brutto", "30,5", "tara", "12")
+        NewRow(xForm.ToolStripButton_Tab_Lagereingang_Neu, xForm.DataGridView_Lagereingang, "brutto", "30", "tara", "12", "netto", "7")
+        NewRow(xForm.ToolStripButton_Tab_Lagereingang_Neu, xForm.DataGridView_Lagereingang, "brutto", "30")
+        Using xWatcher As New DialogWatcher()
+            xForm.ToolStripButton_Lagereingang_Netto_verbuchen.PerformClick()
+            Assert.Contains("Es wurden 3 Einträge bearbeitet." & vbNewLine & "Es wurden 1 Einträge neu zugeordnet.", xWatcher.Messages.Single())
+        End Using
+        Assert.Equal("18,5", Cell(xForm.DataGridView_Lagereingang, 0, "netto"))
+        Assert.Equal("7", Cell(xForm.DataGridView_Lagereingang, 1, "netto"))
+        Assert.Equal("", Cell(xForm.DataGridView_Lagereingang, 2, "netto"))
+        xForm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub GridTabsNumberNewRowsRemoveSelectedRowsAndExport()
+        Dim xForm As TorveTro_00001 = StartWithNewMeasure()
+        NewRow(xForm.ToolStripButton_Tab_Produkt_Neu, xForm.DataGridView_Produkt, "id", "5", "bezeichnung", "Mais")
+        NewRow(xForm.ToolStripButton_Tab_Produkt_Neu, xForm.DataGridView_Produkt, "bezeichnung", "Gras")
+        Assert.Equal("6", Cell(xForm.DataGridView_Produkt, 1, "id"))
+        Dim xFile As String = TempFile(".csv")
+        Using xWatcher As New DialogWatcher(Function(f) DialogWatcher.ChooseFile(f, xFile))
+            xForm.ToolStripButton_Produkt_Export_DGV.PerformClick()
+        End Using
+        Dim xLines() As String = File.ReadAllLines(xFile, Text.Encoding.Default)
+        Assert.Equal(3, xLines.Length)
+        Assert.Contains(";Mais;", xLines(1))
+        xForm.DataGridView_Produkt.CurrentCell = xForm.DataGridView_Produkt.Rows(0).Cells("DataGridView_Produkt_bezeichnung")
+        xForm.ToolStripButton_Tab_Produkt_Entfernen.PerformClick()
+        Dim xSaved As String = TempFile(".britelor")
+        SaveAs(xForm, xSaved)
+        xForm.Close()
+        Dim xOpened As TorveTro_00001 = Open(xSaved)
+        Assert.Equal(1, xOpened.DataGridView_Produkt.Rows.Count)
+        Assert.Equal("Gras", Cell(xOpened.DataGridView_Produkt, 0, "bezeichnung"))
+        xOpened.Close()
+    End Sub
+
+    <Fact>
+    Public Sub GeneralDataFieldsAreCheckedByTheirDataType()
+        Dim xForm As TorveTro_00001 = StartWithNewMeasure()
+        Dim xPLZ As TextBox = xForm.TextBox_Allgemein_Kontakt_PLZ
+        Using xWatcher As New DialogWatcher()
+            xPLZ.Text = "85 354"
+            Dim xArgs As New ComponentModel.CancelEventArgs()
+            Raise(xPLZ, "OnValidating", xArgs)
+            Assert.True(xArgs.Cancel)
+            Assert.Equal({"Bitte geben Sie eine gültige Ganzzahl ein!"}, xWatcher.Messages)
+            Assert.NotEqual(Drawing.Color.White, xPLZ.BackColor)
+            xPLZ.Text = "85354"
+            xArgs = New ComponentModel.CancelEventArgs()
+            Raise(xPLZ, "OnValidating", xArgs)
+            Assert.False(xArgs.Cancel)
+            Assert.Equal(Drawing.Color.White, xPLZ.BackColor)
+        End Using
+        xForm.ToolStripButton_Tab_Allgemein_Bearbeitung.PerformClick()
+        Assert.True(xForm.ToolStripButton_Tab_Allgemein_Bearbeitung.Checked)
+        xForm.ToolStripButton_Tab_Allgemein_Bearbeitung.PerformClick()
+        Assert.False(xForm.ToolStripButton_Tab_Allgemein_Bearbeitung.Checked)
+        xForm.TextBox_Tab_Produkte.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(xForm.TextBox_Tab_Produkte, {EventArgs.Empty})
+        Assert.Same(xForm.TabPage_Produkte, xForm.TabControl_Kontakt.SelectedTab)
+        xForm.Close()
     End Sub
 
 End Class
