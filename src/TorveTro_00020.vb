@@ -997,7 +997,7 @@ Public Class TorveTro_00020
 
                         '*** Kundennummer
                         lastColName = "em_kundennummer_mr"
-                        lastColValue = xeinleiter_ort
+                        lastColValue = xeinleiter_kundennummer_mr
                         If xTableMaindata.Columns.Contains(lastColName) Then
                             .SetValue(lastColValue, xTableMaindata.Columns(lastColName).Ordinal)
                         End If
