@@ -807,11 +807,11 @@ Friend Class TorveTro_00021
                                 Dim uhrzeitStart As DateTime = Nothing, uhrzeitEnde As DateTime = Nothing
                                 If einsatzRow.IsNull("uhrzeit_start") = False Then
                                     Dim startZeit As DateTime = Nothing
-                                    If DateTime.TryParseExact(einsatzRow("uhrzeit_start").ToString, "HHmmss", Nothing, Globalization.DateTimeStyles.None, startZeit) Then uhrzeitStart = startZeit
+                                    If Parser.String_To_Time(einsatzRow("uhrzeit_start").ToString, startZeit) Then uhrzeitStart = startZeit
                                 End If
                                 If einsatzRow.IsNull("uhrzeit_ende") = False Then
                                     Dim endeZeit As DateTime = Nothing
-                                    If DateTime.TryParseExact(einsatzRow("uhrzeit_ende").ToString, "HHmmss", Nothing, Globalization.DateTimeStyles.None, endeZeit) Then uhrzeitEnde = endeZeit
+                                    If Parser.String_To_Time(einsatzRow("uhrzeit_ende").ToString, endeZeit) Then uhrzeitEnde = endeZeit
                                 End If
                                 ' A time that was not parsed stays DateTime.MinValue, and then no
                                 ' hours are computed.

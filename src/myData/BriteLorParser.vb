@@ -167,6 +167,8 @@ Friend Class Parser
     Friend Shared Function String_To_Time(ByVal myStr As String, ByRef myDate As Date) As Boolean                               ' hh:mm:ss
         Dim result As Boolean = True
         Try
+            ' The stored form HHmmss, as Time_To_String writes it, is read like hh:mm:ss.
+            If myStr.Length = 6 AndAlso Not myStr.Contains(":") Then myStr = myStr.Substring(0, 2) & ":" & myStr.Substring(2, 2) & ":" & myStr.Substring(4, 2)
             If myStr.Length >= 2 Then
                 ' INPUT----
                 Dim hh As String = "00"
