@@ -39,10 +39,12 @@ Partial Public Class TorveTro_00001
             End If
 
             If ExitApplication = False Then
-                ' The notice button is hidden and disabled at startup.
+                ' The notice button is shown and enabled only when lflbel_servermessage.xml beside the
+                ' program holds messages; otherwise it stays hidden and disabled.
+                TalviRio_ServerMessage.Load_ServerMessages(GetApplicationStartupPath & System.IO.Path.DirectorySeparatorChar & TorveTro_data.myFileKeys.BEL_ServerMessage, xSL_ServerMessage)
                 With ToolStripSplitButton_Hinweis
-                    .Enabled = False
-                    .Visible = False
+                    .Enabled = xSL_ServerMessage.Count > 0
+                    .Visible = xSL_ServerMessage.Count > 0
                 End With
                 Me.WindowState = FormWindowState.Maximized
 

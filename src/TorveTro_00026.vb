@@ -47,6 +47,9 @@ Partial Public Class TorveTro_00026
             AddHandler LinkLabel_Link1.LinkClicked, AddressOf Eventhandler_LinkLabel_LinkClicked
 
             Load_Dgv_MessageList(DataGridView_Nachrichtenliste, GetSL_ServerMessage)
+            ' The first row is selected while it is added, before its key is set, so the selected
+            ' message is shown here once the rows are complete.
+            Eventhandler_DataGridView_Nachrichtenliste_SelectionChanged(DataGridView_Nachrichtenliste, EventArgs.Empty)
             ' Focus starts on the grid so the arrow keys move through the messages at once.
             ActiveControl = DataGridView_Nachrichtenliste
 
