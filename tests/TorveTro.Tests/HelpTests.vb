@@ -117,7 +117,8 @@ Public Class HelpTests
                                                     Dim xSettings = TryCast(f, TorveTro_00002)
                                                     If xSettings Is Nothing Then Return False
                                                     xShown = xSettings.TextBox_Arbeitsverzeichnis_Stamm.Text & "|" & xSettings.TextBox_Arbeitsverzeichnis_Daten.Text
-                                                    xSettings.ToolStripButton_Exit.PerformClick()
+                                                    ' Its OK button ("Änderungen übernehmen") is hidden as designed: OK is given directly.
+                                                    DialogWatcher.Answer(xSettings, DialogResult.OK)
                                                     Return True
                                                 End Function)
                 RunInMainWindow(xWatcher, Sub(xForm) xForm.ToolStripButton_Einstellungen.PerformClick())
