@@ -7,30 +7,21 @@ Imports System.Reflection
 ''' </summary>
 Public Class HelpTests
 
-    ''' <summary>The folder of TorveTro.exe as built, with Listen\ and Vorlagen\ beside it.</summary>
-    Private Shared ReadOnly ProgramDir As String = Path.GetDirectoryName(GetType(TorveTro_00001).Assembly.Location)
-
     ''' <summary>
-    ''' Puts a file beside the program as this process sees it (Application.StartupPath, the test
-    ''' runner's folder) for one test: a copy of the built program's file, or the given text.
-    ''' Removes what it made when disposed.
+    ''' Writes a file beside the program (Application.StartupPath) for one test and removes it when
+    ''' disposed.
     ''' </summary>
     Private NotInheritable Class BesideProgram
         Implements IDisposable
         Friend ReadOnly FileName As String
-        Private ReadOnly xNewFolder As String
 
-        Friend Sub New(ByVal yRelPath As String, Optional ByVal yText As String = Nothing)
-            FileName = Path.Combine(Application.StartupPath, yRelPath)
-            If yText Is Nothing AndAlso File.Exists(FileName) Then FileName = Nothing : Return
-            Dim xFolder As String = Path.GetDirectoryName(FileName)
-            If Not Directory.Exists(xFolder) Then xNewFolder = xFolder : Directory.CreateDirectory(xFolder)
-            If yText Is Nothing Then File.Copy(Path.Combine(ProgramDir, yRelPath), FileName) Else File.WriteAllText(FileName, yText)
+        Friend Sub New(ByVal yFileName As String, ByVal yText As String)
+            FileName = Path.Combine(Application.StartupPath, yFileName)
+            File.WriteAllText(FileName, yText)
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
-            If FileName IsNot Nothing Then File.Delete(FileName)
-            If xNewFolder IsNot Nothing Then Directory.Delete(xNewFolder)
+            File.Delete(FileName)
         End Sub
     End Class
 
@@ -55,8 +46,7 @@ Public Class HelpTests
     <Fact>
     Public Sub HelpButtonAndF1OpenTheShippedHelpList()
         Dim xSeen As New List(Of String)
-        Using xBeside As New BesideProgram(Path.Combine("Listen", "lflbja_help.xml")),
-              xWatcher As New DialogWatcher(Function(f)
+        Using xWatcher As New DialogWatcher(Function(f)
                                                 Dim xHelp = TryCast(f, TorveTro_00008)
                                                 If xHelp Is Nothing Then Return False
                                                 xSeen.Add(xHelp.ToolStripStatusLabel_HilfeId.Text & "|" & xHelp.TextBox_Bezeichnung.Text)
@@ -100,12 +90,12 @@ Public Class HelpTests
 
     <Fact>
     Public Sub HandbuchFindsTheShippedPdfBesideTheProgram()
-        Using xBeside As New BesideProgram(Path.Combine("Vorlagen", "TorveTro_Handbuch.pdf")), xWatcher As New DialogWatcher()
+        Using xWatcher As New DialogWatcher()
             RunInMainWindow(xWatcher, Sub(xForm) xForm.ToolStripButton_Handbuch.PerformClick())
             ' Without a desktop opener Process.Start may report its own error; the file is found.
             Assert.DoesNotContain(xWatcher.Messages, Function(m) m.StartsWith("Die gewünschte Vorlage konnte nicht"))
         End Using
-        Assert.StartsWith("%PDF-1.4", File.ReadAllText(Path.Combine(ProgramDir, "Vorlagen", "TorveTro_Handbuch.pdf")))
+        Assert.StartsWith("%PDF-1.4", File.ReadAllText(Path.Combine(Application.StartupPath, "Vorlagen", "TorveTro_Handbuch.pdf")))
     End Sub
 
     <Fact>
