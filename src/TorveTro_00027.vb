@@ -85,6 +85,9 @@ Partial Public Class TorveTro_00027
             AddHandler ToolStripButton_Exit.Click, AddressOf Eventhandler_ToolStripButton_Exit_Click
             AddHandler ToolStripButton_ImportStarten.Click, AddressOf Eventhandler_ToolStripButton_ImportStarten_Click
             AddHandler DataGridView_Importdatei.ColumnHeaderMouseDoubleClick, AddressOf Eventhandler_DataGridView_Importdatei_ColumnHeaderMouseDoubleClick
+            ' Mono raises no ColumnHeaderMouseDoubleClick, so there a double click on a header is
+            ' passed on from MouseDoubleClick.
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler DataGridView_Importdatei.MouseDoubleClick, AddressOf Eventhandler_DataGridView_Importdatei_MouseDoubleClick
             GetColKeys.Clear()
             Dim xTableKey As String = Me.xDataTableKey
             If Not getDataTableDefinition Is Nothing Then
@@ -464,6 +467,12 @@ Partial Public Class TorveTro_00027
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
         End Try
     End Function
+    Private Sub Eventhandler_DataGridView_Importdatei_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        Dim xHit As DataGridView.HitTestInfo = DataGridView_Importdatei.HitTest(e.X, e.Y)
+        If xHit.Type = DataGridViewHitTestType.ColumnHeader Then
+            Eventhandler_DataGridView_Importdatei_ColumnHeaderMouseDoubleClick(sender, New DataGridViewCellMouseEventArgs(xHit.ColumnIndex, -1, e.X, e.Y, e))
+        End If
+    End Sub
     Private Sub Eventhandler_DataGridView_Importdatei_ColumnHeaderMouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
         Try
             If TypeOf (sender) Is DataGridView Then

@@ -106,6 +106,9 @@ Public Class TorveTro_00028
 			AddHandler ToolStripButton_Exit.Click, AddressOf Eventhandler_ToolStripButton_Exit_Click
 			AddHandler ToolStripButton_ImportStarten.Click, AddressOf Eventhandler_ToolStripButton_ImportStarten_Click
 			AddHandler DataGridView_Importdatei.ColumnHeaderMouseDoubleClick, AddressOf Eventhandler_DataGridView_Importdatei_ColumnHeaderMouseDoubleClick
+			' Mono raises no ColumnHeaderMouseDoubleClick, so there a double click on a header is
+			' passed on from MouseDoubleClick.
+			If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler DataGridView_Importdatei.MouseDoubleClick, AddressOf Eventhandler_DataGridView_Importdatei_MouseDoubleClick
 
 			' GetColKeys must be filled before the synonym mapping below, because a synonym is
 			' only applied when its target key is listed here.
@@ -569,6 +572,13 @@ Public Class TorveTro_00028
 		End Try
 		Return LocalErgebnis
 	End Function
+
+	Private Sub Eventhandler_DataGridView_Importdatei_MouseDoubleClick(ByVal sender As Object, ByVal e As MouseEventArgs)
+		Dim myHit As DataGridView.HitTestInfo = DataGridView_Importdatei.HitTest(e.X, e.Y)
+		If myHit.Type = DataGridViewHitTestType.ColumnHeader Then
+			Eventhandler_DataGridView_Importdatei_ColumnHeaderMouseDoubleClick(sender, New DataGridViewCellMouseEventArgs(myHit.ColumnIndex, -1, e.X, e.Y, e))
+		End If
+	End Sub
 
 	Private Sub Eventhandler_DataGridView_Importdatei_ColumnHeaderMouseDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs)
 		Try

@@ -72,8 +72,9 @@ Public Class ImportTests
 
     ''' <summary>Double-clicks the header of column yIndex in the import dialog's grid.</summary>
     Private Shared Sub DoubleClickHeader(ByVal yImport As TorveTro_00028, ByVal yIndex As Integer)
-        GetType(DataGridView).GetMethod("OnColumnHeaderMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(yImport.DataGridView_Importdatei,
-            {New DataGridViewCellMouseEventArgs(yIndex, -1, 1, 1, New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0))})
+        Dim xGrid As DataGridView = yImport.DataGridView_Importdatei
+        GetType(Control).GetMethod("OnMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(xGrid,
+            {New MouseEventArgs(MouseButtons.Left, 2, xGrid.GetColumnDisplayRectangle(yIndex, False).X + 5, 5, 0)})
     End Sub
 
     <Fact>
