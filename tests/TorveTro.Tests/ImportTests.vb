@@ -60,11 +60,11 @@ Public Class ImportTests
         Return True
     End Function
 
-    Private Function Csv(ByVal yName As String, ByVal ParamArray yLines() As String) As String
+    ''' <summary>Writes a CSV file into the temp dir and makes it the next file chosen.</summary>
+    Private Sub Csv(ByVal yName As String, ByVal ParamArray yLines() As String)
         xFile = Path.Combine(xDir, yName)
         File.WriteAllLines(xFile, yLines)
-        Return xFile
-    End Function
+    End Sub
 
     Private Shared Function Column(ByVal yGrid As DataGridView, ByVal yKey As String) As String()
         Return yGrid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(yGrid.Name & "_" & yKey).Value)).ToArray()
