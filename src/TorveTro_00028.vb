@@ -106,6 +106,9 @@ Public Class TorveTro_00028
 			AddHandler ToolStripButton_Exit.Click, AddressOf Eventhandler_ToolStripButton_Exit_Click
 			AddHandler ToolStripButton_ImportStarten.Click, AddressOf Eventhandler_ToolStripButton_ImportStarten_Click
 			AddHandler DataGridView_Importdatei.ColumnHeaderMouseDoubleClick, AddressOf Eventhandler_DataGridView_Importdatei_ColumnHeaderMouseDoubleClick
+			' Mono raises no ColumnHeaderMouseDoubleClick, so there a double click on a header is
+			' passed on from MouseDoubleClick.
+			If Type.GetType("Mono.Runtime") IsNot Nothing Then AddHandler DataGridView_Importdatei.MouseDoubleClick, AddressOf Eventhandler_DataGridView_Importdatei_MouseDoubleClick
 
 			' GetColKeys must be filled before the synonym mapping below, because a synonym is
 			' only applied when its target key is listed here.
@@ -339,6 +342,21 @@ Public Class TorveTro_00028
 			' If the target table is missing, nothing is imported and the dialog stays open.
 			If Me.GetDS_Data.Tables.Contains(LocalKey) = True Then
 				Dim myDataTable As DataTable = Me.GetDS_Data.Tables(LocalKey)
+				' Mapped date columns are stored as the grids store them (yyyyMMdd), so that the
+				' duplicate check also finds rows that came through a grid or the farm file.
+				For Each myKey As String In GetColKeys_ImportZuordnung.Keys
+					If Me.getDataTableDefinition(LocalKey).DataValueObjects(myKey).DataType_GUI Is GetType(Date) Then
+						For Each Row As DataGridViewRow In DataGridView_Importdatei.Rows
+							Dim myCell As DataGridViewCell = Row.Cells(GetColKeys_ImportZuordnung(myKey))
+							Dim myDate As Date
+							Dim myText As String = String.Empty
+							If Row.Index > 0 AndAlso myCell.Value IsNot Nothing AndAlso myCell.Value.ToString.Length > 0 AndAlso Parser.String_To_Date(myCell.Value.ToString, myDate) Then
+								Parser.Date_To_String(myDate, myText)
+								myCell.Value = myText
+							End If
+						Next
+					End If
+				Next
 				LoadDgvToDataSet(DataGridView_Importdatei, myDataTable, GetColKeys_ImportZuordnung, GetUniqueColumns)
 				Me.DialogResult = DialogResult.OK
 				Me.Close()
@@ -554,6 +572,13 @@ Public Class TorveTro_00028
 		End Try
 		Return LocalErgebnis
 	End Function
+
+	Private Sub Eventhandler_DataGridView_Importdatei_MouseDoubleClick(ByVal sender As Object, ByVal e As MouseEventArgs)
+		Dim myHit As DataGridView.HitTestInfo = DataGridView_Importdatei.HitTest(e.X, e.Y)
+		If myHit.Type = DataGridViewHitTestType.ColumnHeader Then
+			Eventhandler_DataGridView_Importdatei_ColumnHeaderMouseDoubleClick(sender, New DataGridViewCellMouseEventArgs(myHit.ColumnIndex, -1, e.X, e.Y, e))
+		End If
+	End Sub
 
 	Private Sub Eventhandler_DataGridView_Importdatei_ColumnHeaderMouseDoubleClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs)
 		Try
