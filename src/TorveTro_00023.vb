@@ -49,7 +49,6 @@ Public Class TorveTro_00023
 
 	Protected Overrides Sub LoadUniqueColumns(ByRef yUniqueColumns As SortedList(Of String, String))
 		yUniqueColumns.Clear()
-		yUniqueColumns.Add("datum", String.Empty)
 		yUniqueColumns.Add("lfdnr", String.Empty)
 	End Sub
 End Class

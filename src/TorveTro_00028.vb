@@ -342,21 +342,6 @@ Public Class TorveTro_00028
 			' If the target table is missing, nothing is imported and the dialog stays open.
 			If Me.GetDS_Data.Tables.Contains(LocalKey) = True Then
 				Dim myDataTable As DataTable = Me.GetDS_Data.Tables(LocalKey)
-				' Mapped date columns are stored as the grids store them (yyyyMMdd), so that the
-				' duplicate check also finds rows that came through a grid or the farm file.
-				For Each myKey As String In GetColKeys_ImportZuordnung.Keys
-					If Me.getDataTableDefinition(LocalKey).DataValueObjects(myKey).DataType_GUI Is GetType(Date) Then
-						For Each Row As DataGridViewRow In DataGridView_Importdatei.Rows
-							Dim myCell As DataGridViewCell = Row.Cells(GetColKeys_ImportZuordnung(myKey))
-							Dim myDate As Date
-							Dim myText As String = String.Empty
-							If Row.Index > 0 AndAlso myCell.Value IsNot Nothing AndAlso myCell.Value.ToString.Length > 0 AndAlso Parser.String_To_Date(myCell.Value.ToString, myDate) Then
-								Parser.Date_To_String(myDate, myText)
-								myCell.Value = myText
-							End If
-						Next
-					End If
-				Next
 				LoadDgvToDataSet(DataGridView_Importdatei, myDataTable, GetColKeys_ImportZuordnung, GetUniqueColumns)
 				Me.DialogResult = DialogResult.OK
 				Me.Close()

@@ -29,7 +29,8 @@ Friend Class DialogWatcher
         Dim xText As String = MessageText(yForm)
         If xText IsNot Nothing Then Messages.Add(xText)
         If xHandler IsNot Nothing AndAlso xHandler(yForm) Then Return
-        If xText IsNot Nothing Then Answer(yForm, DialogResult.OK)
+        ' A form that no one took yet is looked at again on a later tick.
+        If xText IsNot Nothing Then Answer(yForm, DialogResult.OK) Else xSeen.Remove(yForm)
     End Sub
 
     ''' <summary>The text of a message box, or Nothing for any other form.</summary>

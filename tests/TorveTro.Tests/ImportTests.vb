@@ -46,11 +46,11 @@ Public Class ImportTests
         ElseIf TypeOf yForm Is TorveTro_00028 Then
             Dim xImport As TorveTro_00028 = CType(yForm, TorveTro_00028)
             ' Its Load shows the file dialog first; the dialog is visited again after that.
-            If xImport.TextBox_ImportDateiname.Text.Length = 0 Then yForm.Tag = Nothing : Return True
+            If xImport.TextBox_ImportDateiname.Text.Length = 0 Then Return False
             yForm.BeginInvoke(New Action(Sub() xOnImport(xImport)))
         ElseIf TypeOf yForm Is TorveTro_00027 Then
             Dim xContacts As TorveTro_00027 = CType(yForm, TorveTro_00027)
-            If xContacts.TextBox_ImportDateiname.Text.Length = 0 Then yForm.Tag = Nothing : Return True
+            If xContacts.TextBox_ImportDateiname.Text.Length = 0 Then Return False
             yForm.BeginInvoke(New Action(AddressOf xContacts.ToolStripButton_ImportStarten.PerformClick))
         ElseIf xFile Is Nothing Then
             DialogWatcher.Answer(yForm, DialogResult.Cancel)
@@ -153,18 +153,18 @@ Public Class ImportTests
                     End Sub
         xForm.ToolStripButton_Wiegeschein_Import.PerformClick()
         Assert.Equal({"autokey=1", "lfdnr=3", "uhrzeit=0", "Uhrzeit", "AutoKey", "n.n.", "WS-Nr", "False", " Noch nicht zugeordnete Spalten:  datum",
-                      "Duplikate werden nicht importiert, abgeglichen werden folgende Spalten:  datum, lfdnr"}, xSeen)
+                      "Duplikate werden nicht importiert, abgeglichen werden folgende Spalten:  lfdnr"}, xSeen)
         Assert.Empty(Column(xForm.DataGridView_Lagereingang, "lfdnr"))
     End Sub
 
     <Fact>
-    Public Sub DuplicatesOfDateAndSlipNumberAreSkipped()
-        Csv("wiege.csv", "Datum;WS-Nr", "15.03.2024;101", "15.03.2024;102", "15.03.2024;101", "16.03.2024;101")
+    Public Sub DuplicatesOfTheSlipNumberAreSkipped()
+        Csv("wiege.csv", "Datum;WS-Nr", "15.03.2024;101", "15.03.2024;102", "16.03.2024;101")
         xForm.ToolStripButton_Wiegeschein_Import.PerformClick()
         xForm.ToolStripButton_Wiegeschein_Import.PerformClick()
-        Assert.Equal({"101", "102", "101"}, Column(xForm.DataGridView_Lagereingang, "lfdnr"))
-        Assert.Equal({"Es wurden insgesamt 4 Datensätze gelesen.", "Davon konnten 3 Datensätze importiert werden.", "Davon konnten 1 Datensätze nicht importiert werden, weil sie bereits vorhanden sind.", "",
-                      "Es wurden insgesamt 4 Datensätze gelesen.", "Davon konnten 0 Datensätze importiert werden.", "Davon konnten 4 Datensätze nicht importiert werden, weil sie bereits vorhanden sind.", ""},
+        Assert.Equal({"101", "102"}, Column(xForm.DataGridView_Lagereingang, "lfdnr"))
+        Assert.Equal({"Es wurden insgesamt 3 Datensätze gelesen.", "Davon konnten 2 Datensätze importiert werden.", "Davon konnten 1 Datensätze nicht importiert werden, weil sie bereits vorhanden sind.", "",
+                      "Es wurden insgesamt 3 Datensätze gelesen.", "Davon konnten 0 Datensätze importiert werden.", "Davon konnten 3 Datensätze nicht importiert werden, weil sie bereits vorhanden sind.", ""},
                      String.Join(vbCrLf, xWatcher.Messages).Split({vbCrLf}, StringSplitOptions.None))
     End Sub
 
