@@ -227,8 +227,8 @@ Partial Public Class TorveTro_00001
             End With
             '//ENDE
 
-            If Me.xAutoStart_AllowWithoutLogin_AndUserRigthsMandant And Not My.Computer.FileSystem.FileExists(Me.GetApplicationStartupPath & "\lflbel_keyfile.xml") Then
-                ' Autostart path, taken only when autostart is allowed and no lflbel_keyfile.xml
+            If Me.xAutoStart_AllowWithoutLogin_AndUserRigthsMandant And Not My.Computer.FileSystem.FileExists(Me.GetApplicationStartupPath & "\" & TalviRio_keytool.myConstFileName_KeyFile_dlgbja) Then
+                ' Autostart path, taken only when autostart is allowed and no lflbja_keyfile.xml
                 ' exists in the startup folder. The start parameters are used as they are and no
                 ' login dialog is shown. If the key file is present, the normal login is used even
                 ' when autostart is set.
