@@ -156,6 +156,16 @@ Partial Public Class TorveTro_00001
                 AddHandler DataGridView_Kontakt.DataError, AddressOf Eventhandler_Error_DGV_DataError
                 AddHandler DataGridView_Maschinen.DataError, AddressOf Eventhandler_Error_DGV_DataError
                 AddHandler DataGridView_Produkt.DataError, AddressOf Eventhandler_Error_DGV_DataError
+                AddHandler DataGridView_MaschinenEinsatz.CellValidating, AddressOf Eventhandler_Validating_DGVCell
+                AddHandler DataGridView_Lagereingang.CellValidating, AddressOf Eventhandler_Validating_DGVCell
+                AddHandler DataGridView_Kontakt.CellValidating, AddressOf Eventhandler_Validating_DGVCell
+                AddHandler DataGridView_Maschinen.CellValidating, AddressOf Eventhandler_Validating_DGVCell
+                AddHandler DataGridView_Produkt.CellValidating, AddressOf Eventhandler_Validating_DGVCell
+                AddHandler DataGridView_MaschinenEinsatz.HelpRequested, AddressOf Eventhandler_HelpRequested_DGVCell
+                AddHandler DataGridView_Lagereingang.HelpRequested, AddressOf Eventhandler_HelpRequested_DGVCell
+                AddHandler DataGridView_Kontakt.HelpRequested, AddressOf Eventhandler_HelpRequested_DGVCell
+                AddHandler DataGridView_Maschinen.HelpRequested, AddressOf Eventhandler_HelpRequested_DGVCell
+                AddHandler DataGridView_Produkt.HelpRequested, AddressOf Eventhandler_HelpRequested_DGVCell
 
                 AddHandler ToolStripSplitButton_Codierung_Fernbedienung.ButtonClick, AddressOf Eventhandler_ToolStripSplitButton_Codierung_Fernbedienung_ButtonClick
                 AddHandler ToolStripSplitButton_Ansicht.ButtonClick, AddressOf Eventhandler_ToolStripSplitButton_Ansicht_ButtonClick

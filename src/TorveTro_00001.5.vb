@@ -72,6 +72,16 @@ Partial Public Class TorveTro_00001
             RemoveHandler DataGridView_Kontakt.DataError, AddressOf Eventhandler_Error_DGV_DataError
             RemoveHandler DataGridView_Maschinen.DataError, AddressOf Eventhandler_Error_DGV_DataError
             RemoveHandler DataGridView_Produkt.DataError, AddressOf Eventhandler_Error_DGV_DataError
+            RemoveHandler DataGridView_MaschinenEinsatz.CellValidating, AddressOf Eventhandler_Validating_DGVCell
+            RemoveHandler DataGridView_Lagereingang.CellValidating, AddressOf Eventhandler_Validating_DGVCell
+            RemoveHandler DataGridView_Kontakt.CellValidating, AddressOf Eventhandler_Validating_DGVCell
+            RemoveHandler DataGridView_Maschinen.CellValidating, AddressOf Eventhandler_Validating_DGVCell
+            RemoveHandler DataGridView_Produkt.CellValidating, AddressOf Eventhandler_Validating_DGVCell
+            RemoveHandler DataGridView_MaschinenEinsatz.HelpRequested, AddressOf Eventhandler_HelpRequested_DGVCell
+            RemoveHandler DataGridView_Lagereingang.HelpRequested, AddressOf Eventhandler_HelpRequested_DGVCell
+            RemoveHandler DataGridView_Kontakt.HelpRequested, AddressOf Eventhandler_HelpRequested_DGVCell
+            RemoveHandler DataGridView_Maschinen.HelpRequested, AddressOf Eventhandler_HelpRequested_DGVCell
+            RemoveHandler DataGridView_Produkt.HelpRequested, AddressOf Eventhandler_HelpRequested_DGVCell
 
             RemoveHandler ToolStripButton_Einstellungen.Click, AddressOf Eventhandler_ToolStripButton_Einstellungen_Click
             RemoveHandler ToolStripButton_info.Click, AddressOf Eventhandler_ToolStripButton_info_Click
@@ -326,7 +336,8 @@ Partial Public Class TorveTro_00001
 
     ''' <summary>
     ''' Start state for the edit indicators: both the tool strip button and the tab button of each
-    ''' listed tab are set to red. Whatever switches them to another colour must cover both sets.
+    ''' listed tab are set to red, and the tool strip button's text to "Nein". Whatever switches
+    ''' them to another colour must cover both sets.
     ''' </summary>
     Private Sub GuiSetStart_Bearbeitungsstatus()
         Try
@@ -337,6 +348,15 @@ Partial Public Class TorveTro_00001
             ToolStripButton_Tab_Maschinen_Bearbeitung.BackColor = Color.Red
             ToolStripButton_Tab_Produkt_Bearbeitung.BackColor = Color.Red
             ToolStripButton_Tab_Kontakt_Bearbeitung.BackColor = Color.Red
+            ToolStripButton_Tab_MaschinenErgaenzungsdaten_Bearbeitung.BackColor = Color.Red
+
+            ToolStripButton_Tab_Allgemein_Bearbeitung.Text = "Nein"
+            ToolStripButton_Tab_Lagereingang_Bearbeitung.Text = "Nein"
+            ToolStripButton_Tab_MaschinenEinsatz_Bearbeitung.Text = "Nein"
+            ToolStripButton_Tab_Maschinen_Bearbeitung.Text = "Nein"
+            ToolStripButton_Tab_Produkt_Bearbeitung.Text = "Nein"
+            ToolStripButton_Tab_Kontakt_Bearbeitung.Text = "Nein"
+            ToolStripButton_Tab_MaschinenErgaenzungsdaten_Bearbeitung.Text = "Nein"
 
             Button_Tab_Allgemein.BackColor = Color.Red
             Button_Tab_Lagereingang.BackColor = Color.Red
@@ -344,6 +364,7 @@ Partial Public Class TorveTro_00001
             Button_Tab_Maschine.BackColor = Color.Red
             Button_Tab_Produkte.BackColor = Color.Red
             Button_Tab_Flurstueck.BackColor = Color.Red
+            Button_Tab_Ergaenzungsdaten.BackColor = Color.Red
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")

@@ -21,6 +21,8 @@ Namespace myData
                     End If
                 Next
                 For Each row As DataGridViewRow In yDGV.Rows
+                    ' Rows hidden by DGV_RemoveRow_Selected are left out, as saving leaves them out.
+                    If row.Visible = False Then Continue For
                     ' Cells are placed by ordinal into an array sized to the export table. Cells
                     ' left unset become empty fields.
                     Dim cells(localDT.Columns.Count - 1) As Object

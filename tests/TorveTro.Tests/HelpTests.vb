@@ -43,16 +43,19 @@ Public Class HelpTests
         End Try
     End Sub
 
+    ''' <summary>Notes the help window's id and Bezeichnung in ySeen and closes it.</summary>
+    Private Shared Function CloseHelp(ByVal yForm As Form, ByVal ySeen As List(Of String)) As Boolean
+        Dim xHelp = TryCast(yForm, TorveTro_00008)
+        If xHelp Is Nothing Then Return False
+        ySeen.Add(xHelp.ToolStripStatusLabel_HilfeId.Text & "|" & xHelp.TextBox_Bezeichnung.Text)
+        xHelp.ToolStripButton_Exit.PerformClick()
+        Return True
+    End Function
+
     <Fact>
     Public Sub HelpButtonAndF1OpenTheShippedHelpList()
         Dim xSeen As New List(Of String)
-        Using xWatcher As New DialogWatcher(Function(f)
-                                                Dim xHelp = TryCast(f, TorveTro_00008)
-                                                If xHelp Is Nothing Then Return False
-                                                xSeen.Add(xHelp.ToolStripStatusLabel_HilfeId.Text & "|" & xHelp.TextBox_Bezeichnung.Text)
-                                                xHelp.ToolStripButton_Exit.PerformClick()
-                                                Return True
-                                            End Function)
+        Using xWatcher As New DialogWatcher(Function(f) CloseHelp(f, xSeen))
             RunInMainWindow(xWatcher, Sub(xForm)
                                           xForm.ToolStripButton_Help.PerformClick()
                                           ' F1 on a field of the Allgemein tab raises HelpRequested.
@@ -241,6 +244,23 @@ Public Class HelpTests
                 Assert.Equal(DialogResult.Cancel, xLogin.ShowDialog())
             End Using
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub F1OnAGridCellAndOnTheDieselPriceShowsTheirHelpText()
+        Dim xForm As TorveTro_00001 = MainWindowTests.StartWithNewMeasure()
+        Dim xGrid As DataGridView = xForm.DataGridView_Lagereingang
+        MainWindowTests.NewRow(xForm.ToolStripButton_Tab_Lagereingang_Neu, xGrid)
+        xGrid.CurrentCell = xGrid.Rows(0).Cells("DataGridView_Lagereingang_datum")
+        Dim xSeen As New List(Of String)
+        Using xWatcher As New DialogWatcher(Function(f) CloseHelp(f, xSeen))
+            For Each xControl As Control In {xGrid, xForm.TextBox_Ergaenzungsdaten_DieselKraftstoff}
+                GetType(Control).GetMethod("OnHelpRequested", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(xControl, {New HelpEventArgs(Drawing.Point.Empty)})
+            Next
+            Assert.Empty(xWatcher.Messages)
+        End Using
+        xForm.Close()
+        Assert.Equal({"Hilfe-ID: 10003|Datum", "Hilfe-ID: 13001|Preis Dieselkraftstoff"}, xSeen)
     End Sub
 
 End Class

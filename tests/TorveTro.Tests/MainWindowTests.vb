@@ -182,15 +182,16 @@ Public Class MainWindowTests
         NewRow(xForm.ToolStripButton_Tab_Produkt_Neu, xForm.DataGridView_Produkt, "id", "5", "bezeichnung", "Mais")
         NewRow(xForm.ToolStripButton_Tab_Produkt_Neu, xForm.DataGridView_Produkt, "bezeichnung", "Gras")
         Assert.Equal("6", Cell(xForm.DataGridView_Produkt, 1, "id"))
+        xForm.DataGridView_Produkt.CurrentCell = xForm.DataGridView_Produkt.Rows(0).Cells("DataGridView_Produkt_bezeichnung")
+        xForm.ToolStripButton_Tab_Produkt_Entfernen.PerformClick()
         Dim xFile As String = TempFile(".csv")
         Using xWatcher As New DialogWatcher(Function(f) DialogWatcher.ChooseFile(f, xFile))
             xForm.ToolStripButton_Produkt_Export_DGV.PerformClick()
         End Using
+        ' The removed row is left out of the export, as it is left out of the saved file.
         Dim xLines() As String = File.ReadAllLines(xFile, Text.Encoding.Default)
-        Assert.Equal(3, xLines.Length)
-        Assert.Contains(";Mais;", xLines(1))
-        xForm.DataGridView_Produkt.CurrentCell = xForm.DataGridView_Produkt.Rows(0).Cells("DataGridView_Produkt_bezeichnung")
-        xForm.ToolStripButton_Tab_Produkt_Entfernen.PerformClick()
+        Assert.Equal(2, xLines.Length)
+        Assert.Contains(";Gras;", xLines(1))
         Dim xSaved As String = TempFile(".britelor")
         SaveAs(xForm, xSaved)
         xForm.Close()
@@ -224,6 +225,44 @@ Public Class MainWindowTests
         xForm.TextBox_Tab_Produkte.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(xForm.TextBox_Tab_Produkte, {EventArgs.Empty})
         Assert.Same(xForm.TabPage_Produkte, xForm.TabControl_Kontakt.SelectedTab)
         xForm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AWrongNumberInAGridCellGetsTheCheckMessage()
+        Dim xForm As TorveTro_00001 = StartWithNewMeasure()
+        Dim xGrid As DataGridView = xForm.DataGridView_Lagereingang
+        NewRow(xForm.ToolStripButton_Tab_Lagereingang_Neu, xGrid, "brutto", "30")
+        xForm.TabControl_Kontakt.SelectedTab = CType(xGrid.Parent.Parent, TabPage)
+        xGrid.CurrentCell = xGrid.Rows(0).Cells("DataGridView_Lagereingang_brutto")
+        xGrid.BeginEdit(True)
+        xGrid.EditingControl.Text = "abc"
+        Using xWatcher As New DialogWatcher()
+            xGrid.CurrentCell = xGrid.Rows(0).Cells("DataGridView_Lagereingang_tara")
+            Assert.Equal({"Bitte geben Sie eine gültige Kommazahl ein!"}, xWatcher.Messages)
+        End Using
+        xForm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub OpeningASecondFileShowsEachStatusButtonAsTheFileSays()
+        Dim xForm As TorveTro_00001 = StartWithNewMeasure()
+        Dim xNone As String = TempFile(".britelor")
+        SaveAs(xForm, xNone)
+        xForm.ToolStripButton_Tab_Allgemein_Bearbeitung.PerformClick()
+        xForm.ToolStripButton_Tab_MaschinenErgaenzungsdaten_Bearbeitung.PerformClick()
+        Dim xTwo As String = TempFile(".britelor")
+        SaveAs(xForm, xTwo)
+        xForm.Close()
+        Dim xOpened As TorveTro_00001 = Open(xTwo)
+        Dim xStatus As Func(Of String) = Function() String.Join("|", {xOpened.ToolStripButton_Tab_Allgemein_Bearbeitung, xOpened.ToolStripButton_Tab_MaschinenErgaenzungsdaten_Bearbeitung, xOpened.ToolStripButton_Tab_Produkt_Bearbeitung}.Select(Function(b) b.Text & " " & b.BackColor.Name))
+        Assert.Equal("Ja Green|Ja Green|Nein Red", xStatus())
+        For Each xFile As String In {xNone, xTwo, xTwo}
+            Using xWatcher As New DialogWatcher(Function(f) DialogWatcher.ChooseFile(f, xFile) OrElse DialogWatcher.Answer(f, DialogResult.No))
+                xOpened.ToolStripSplitButton_Laden_XML.PerformClick()
+            End Using
+            Assert.Equal(If(xFile = xNone, "Nein Red|Nein Red|Nein Red", "Ja Green|Ja Green|Nein Red"), xStatus())
+        Next
+        xOpened.Close()
     End Sub
 
 End Class
