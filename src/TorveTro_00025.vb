@@ -422,6 +422,7 @@ Public Class TorveTro_00025
                 .Add(xDGVTBC_DisplayMember)
                 .Add(xDGVTBC_MemberDigits)
             End With
+            myData.functions.Attach_DGV_MonoCellMapping(yDGV)
 
             'Werte laden
             For Each xKey As String In yAutoKeyMember.Keys

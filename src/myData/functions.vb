@@ -1294,10 +1294,95 @@ Namespace myData
                             MsgBox("Unbekannter DGV-Spalten-Typ bei folgenden Key: " & myDataTableKey & vbNewLine & "DGV-Spalte " & key_Col & " konnte nicht erstellt werden!", MsgBoxStyle.Exclamation, "Hinweis")
                     End Select
                 Next
+                Attach_DGV_MonoCellMapping(myDGV)
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
             End Try
         End Sub
+
+#Region "DGV under Mono"
+        ''' <summary>
+        ''' Mono's grid maps neither a combobox cell's value to its DisplayMember and the chosen entry
+        ''' back to its ValueMember, nor a checkbox cell's TrueValue/FalseValue to its tick and back.
+        ''' Under Mono only, these handlers do that for the grid's combobox and checkbox cells; a
+        ''' repeated call attaches them once.
+        ''' </summary>
+        Friend Shared Sub Attach_DGV_MonoCellMapping(ByRef myDGV As DataGridView)
+            If Type.GetType("Mono.Runtime") Is Nothing Then Exit Sub
+            ' Mono creates the form's BindingContext on its first use and then rebinds the grid,
+            ' which ends the first combobox edit as it begins. It is created here, before any edit.
+            Dim myBindingContext As BindingContext = myDGV.BindingContext
+            RemoveHandler myDGV.CellFormatting, AddressOf Eventhandler_MonoDGV_CellFormatting
+            RemoveHandler myDGV.CellPainting, AddressOf Eventhandler_MonoDGV_CellPainting
+            RemoveHandler myDGV.CellBeginEdit, AddressOf Eventhandler_MonoDGV_CellBeginEdit
+            RemoveHandler myDGV.EditingControlShowing, AddressOf Eventhandler_MonoDGV_EditingControlShowing
+            RemoveHandler myDGV.CellValueChanged, AddressOf Eventhandler_MonoDGV_CellValueChanged
+            AddHandler myDGV.CellFormatting, AddressOf Eventhandler_MonoDGV_CellFormatting
+            AddHandler myDGV.CellPainting, AddressOf Eventhandler_MonoDGV_CellPainting
+            AddHandler myDGV.CellBeginEdit, AddressOf Eventhandler_MonoDGV_CellBeginEdit
+            AddHandler myDGV.EditingControlShowing, AddressOf Eventhandler_MonoDGV_EditingControlShowing
+            AddHandler myDGV.CellValueChanged, AddressOf Eventhandler_MonoDGV_CellValueChanged
+        End Sub
+        ''' <summary>A combobox cell shows the DisplayMember of the list entry whose ValueMember it holds.</summary>
+        Private Shared Sub Eventhandler_MonoDGV_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs)
+            If e.RowIndex < 0 Or e.ColumnIndex < 0 Or e.Value Is Nothing Then Exit Sub
+            Dim myCB As DataGridViewComboBoxColumn = TryCast(CType(sender, DataGridView).Columns(e.ColumnIndex), DataGridViewComboBoxColumn)
+            If myCB Is Nothing OrElse TypeOf myCB.DataSource IsNot DataView Then Exit Sub
+            For Each myItem As DataRowView In CType(myCB.DataSource, DataView)
+                If myItem(myCB.ValueMember).ToString = e.Value.ToString Then
+                    e.Value = myItem(myCB.DisplayMember).ToString
+                    e.FormattingApplied = True
+                    Exit Sub
+                End If
+            Next
+        End Sub
+        ''' <summary>A checkbox cell is drawn ticked for its TrueValue, as Mono draws a tick only for True.</summary>
+        Private Shared Sub Eventhandler_MonoDGV_CellPainting(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs)
+            If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
+            Dim myCell As DataGridViewCheckBoxCell = TryCast(CType(sender, DataGridView).Rows(e.RowIndex).Cells(e.ColumnIndex), DataGridViewCheckBoxCell)
+            If myCell Is Nothing Then Exit Sub
+            e.Paint(e.ClipBounds, e.PaintParts And Not DataGridViewPaintParts.ContentForeground)
+            Dim myState As VisualStyles.CheckBoxState = If(IsTicked_MonoDGV(myCell, myCell.EditedFormattedValue), VisualStyles.CheckBoxState.CheckedNormal, VisualStyles.CheckBoxState.UncheckedNormal)
+            CheckBoxRenderer.DrawCheckBox(e.Graphics, New Point(e.CellBounds.X + (e.CellBounds.Width - 13) \ 2, e.CellBounds.Y + (e.CellBounds.Height - 13) \ 2), myState)
+            e.Handled = True
+        End Sub
+        Private Shared Function IsTicked_MonoDGV(ByVal myCell As DataGridViewCheckBoxCell, ByVal myValue As Object) As Boolean
+            Return Object.Equals(myValue, True) OrElse Object.Equals(myValue, myCell.TrueValue)
+        End Function
+        ''' <summary>
+        ''' Mono toggles a checkbox cell from its value only when that is a Boolean, so the edit starts
+        ''' from the tick that the cell's TrueValue/FalseValue stands for.
+        ''' </summary>
+        Private Shared Sub Eventhandler_MonoDGV_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs)
+            Dim myCell As DataGridViewCheckBoxCell = TryCast(CType(sender, DataGridView).Rows(e.RowIndex).Cells(e.ColumnIndex), DataGridViewCheckBoxCell)
+            If myCell Is Nothing Then Exit Sub
+            myCell.EditingCellFormattedValue = IsTicked_MonoDGV(myCell, myCell.Value)
+            myCell.EditingCellValueChanged = True
+        End Sub
+        ''' <summary>The drop-down list of a combobox cell opens on the entry the cell holds, or on none.</summary>
+        Private Shared Sub Eventhandler_MonoDGV_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs)
+            Dim myCombo As ComboBox = TryCast(e.Control, ComboBox)
+            If myCombo Is Nothing Then Exit Sub
+            myCombo.SelectedIndex = -1
+            Dim myValue As Object = CType(sender, DataGridView).CurrentCell.Value
+            If myValue IsNot Nothing Then myCombo.SelectedValue = myValue
+        End Sub
+        ''' <summary>
+        ''' A tick is stored as the checkbox cell's TrueValue/FalseValue, and a chosen list entry as its
+        ''' ValueMember, where Mono stores True/False and the shown text.
+        ''' </summary>
+        Private Shared Sub Eventhandler_MonoDGV_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+            If e.RowIndex < 0 Or e.ColumnIndex < 0 Then Exit Sub
+            Dim myDGV As DataGridView = CType(sender, DataGridView)
+            Dim myCell As DataGridViewCell = myDGV.Rows(e.RowIndex).Cells(e.ColumnIndex)
+            If TypeOf myCell Is DataGridViewCheckBoxCell And TypeOf myCell.Value Is Boolean Then
+                myCell.Value = If(CBool(myCell.Value), CType(myCell, DataGridViewCheckBoxCell).TrueValue, CType(myCell, DataGridViewCheckBoxCell).FalseValue)
+            ElseIf TypeOf myCell Is DataGridViewComboBoxCell And myCell.IsInEditMode And TypeOf myDGV.EditingControl Is ComboBox Then
+                Dim mySelectedValue As Object = CType(myDGV.EditingControl, ComboBox).SelectedValue
+                If mySelectedValue IsNot Nothing AndAlso Not mySelectedValue.Equals(myCell.Value) Then myCell.Value = mySelectedValue
+            End If
+        End Sub
+#End Region
 
     End Class
 End Namespace

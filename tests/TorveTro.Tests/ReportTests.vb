@@ -27,7 +27,7 @@ Public Class ReportTests
     ''' clicks "Berichte laden", hands the report windows that opened and the messages to yCheck,
     ''' and closes everything.
     ''' </summary>
-    Private Shared Sub RunReports(ByVal yTick As Action(Of TorveTro_00011), ByVal yCheck As Action(Of List(Of Form), List(Of String)),
+    Friend Shared Sub RunReports(ByVal yTick As Action(Of TorveTro_00011), ByVal yCheck As Action(Of List(Of Form), List(Of String)),
                                   Optional ByVal yFarm As String = Farm, Optional ByVal yEdit As Action(Of TorveTro_00001) = Nothing)
         Dim xFile As String = Path.Combine(Path.GetTempPath(), "rt5_" & Guid.NewGuid().ToString("N") & ".britelor")
         File.WriteAllText(xFile, yFarm)
@@ -62,7 +62,7 @@ Public Class ReportTests
         End Try
     End Sub
 
-    Private Shared Function Report(ByVal yForm As Form, ByVal yTable As String) As DataTable
+    Friend Shared Function Report(ByVal yForm As Form, ByVal yTable As String) As DataTable
         Dim xSet As DataSetReport = If(TryCast(yForm, TorveTro_00018)?.DataSetReport, If(TryCast(yForm, TorveTro_00030)?.DataSetReport,
                                     If(TryCast(yForm, TorveTro_00020)?.DataSetReport, CType(yForm, TorveTro_00021).DataSetReport)))
         Return xSet.Tables(yTable)
