@@ -190,7 +190,7 @@ Partial Public Class TorveTro_00001
                     keyfigure.Add_Adapter_GetValue_DefaultValue(0.0#)
 
                     keyfigure = .Add_KeyFigure("bja1012", "Sonstige", "€", GetType(System.Double).FullName, String.Empty)
-                    keyfigure.Add_Adapter_GUI(True, "Ökonomie (TRUE, pag. Leistungen)", 2, "bja", "Ökonomie")
+                    keyfigure.Add_Adapter_GUI(True, "Ökonomie (pag. Leistungen)", 2, "bja", "Ökonomie")
                     keyfigure.Add_Adapter_GetValue_MeasuredValue("leistungen", String.Empty, "k1012_sum", "kf_werteverrechnung_summe", Nothing)
                     keyfigure.Add_Adapter_GetValue_DefaultValue(0.0#)
 
@@ -595,7 +595,7 @@ Partial Public Class TorveTro_00001
                           , "Kalkulatorische Abschreibungen (" + EVLAREL_KeyFigure.Bewertungsansatz.Bewertungsansatz_Standard.vName + ") - Bereich " + V_BGA_Bereich(vDefaultTargetValue) _
                           , "€", GetType(System.Double).FullName, String.Empty _
                           )
-                        keyfigure.Add_Adapter_GUI(True, "Ökonomie (kalk. Kosten)", 2, "bja", "Report10008 (" + EVLAREL_KeyFigure.Bewertungsansatz.Bewertungsansatz_Standard.vKey + ")")
+                        keyfigure.Add_Adapter_GUI(True, "Ökonomie (kalk. Kosten)", 2, "bja", "Report10008 (" + EVLAREL_KeyFigure.Bewertungsansatz.Bewertungsansatz_Standard.vName + ")")
                         ' Per-area depreciation reuses ZWS_1. The list here filters by area only,
                         ' so every AfA category except those removed by constraintL1b is summed.
                         keyfigure.Add_Adapter_GetValue_MeasuredValue(AdapterGetValue_MeasuredValue_ZWS_1, constraintLaL)
@@ -609,7 +609,7 @@ Partial Public Class TorveTro_00001
                           , "€", GetType(System.Double).FullName, String.Empty _
                           , True, EVLAREL_KeyFigure.Bewertungsansatz.Bewertungsansatz_LANNETOR.vKey _
                           )
-                        keyfigure.Add_Adapter_GUI(True, "Ökonomie (kalk. Kosten)", 2, "bja", "Report10008 (" + EVLAREL_KeyFigure.Bewertungsansatz.Bewertungsansatz_LANNETOR.vKey + ")")
+                        keyfigure.Add_Adapter_GUI(True, "Ökonomie (kalk. Kosten)", 2, "bja", "Report10008 (" + EVLAREL_KeyFigure.Bewertungsansatz.Bewertungsansatz_LANNETOR.vName + ")")
                         keyfigure.Add_Adapter_GetValue_MeasuredValue(AdapterGetValue_MeasuredValue_ZWS_2, constraintLaL)
                         keyfigure.Add_Adapter_GetValue_DefaultValue(0.0#)
                         keyfigure = Nothing
@@ -1172,7 +1172,7 @@ Partial Public Class TorveTro_00001
                         + " + " + prefix + "bja70205" + suffix _
                         + " + " + prefix + "bja70206" + suffix _
                         + " + " + prefix + "bja70207" + suffix _
-                        + " + " + prefix + "bja620400" + suffix _
+                        + " + " + prefix + "bja6200499" + suffix _
                     )
 
                     keyfigure = .Add_KeyFigure("bja70300", "Ext. WN: Summe kalk. Leistungen", "€", GetType(System.Double).FullName, String.Empty)
@@ -1193,8 +1193,8 @@ Partial Public Class TorveTro_00001
                         + " + " + prefix + "bja70405" + suffix _
                         + " + " + prefix + "bja70406" + suffix _
                         + " + " + prefix + "bja70407" + suffix _
-                        + " + " + prefix + "bja70480" + suffix _
-                        + " + " + prefix + "bja600499" + suffix _
+                        + " + " + prefix + "bja70408" + suffix _
+                        + " + " + prefix + "bja6000499" + suffix _
                     )
 
                     keyfigure = .Add_KeyFigure("bja70500", "Ext. WN: Saldo (kalk.)", "€", GetType(System.Double).FullName, String.Empty)
@@ -1339,7 +1339,7 @@ Partial Public Class TorveTro_00001
                     keyfigure.Add_Adapter_GUI(True, "Ökonomie (pag. Kosten)", 2, "bja", "Report10008 (individuell)")
                     keyfigure.Add_Adapter_GetValue_DerivatedValue( _
                         prefix + "bja2024" + suffix _
-                        + " + " + prefix + "bja60199" + suffix _
+                        + " + " + prefix + "bja6000199" + suffix _
                     )
 
                     keyfigure = .Add_KeyFigure("evlarel10008019", "Bericht 10008 - Summe Zeile 19", "€", GetType(System.Double).FullName, String.Empty)
@@ -1758,7 +1758,7 @@ Partial Public Class TorveTro_00001
 
                     keyfigure = .Add_KeyFigure("bja11005", "Auslastung BHKW", "%", GetType(System.Double).FullName, String.Empty)
                     keyfigure.Add_Adapter_GUI(False, "Technik", 2, "bja", "[3] Bereich Energie")
-                    keyfigure.Add_Adapter_GetValue_DerivatedValue("(" + prefix + "bja10020" + suffix + " / " + prefix + "bja10019" + suffix + ") / " + prefix + "bja10002" + suffix + ")")
+                    keyfigure.Add_Adapter_GetValue_DerivatedValue("((" + prefix + "bja10020" + suffix + " / " + prefix + "bja10019" + suffix + ") / " + prefix + "bja10002" + suffix + ")")
 
                     keyfigure = .Add_KeyFigure("bja11006", "Elektrischer Nutzungsgrad", "%", GetType(System.Double).FullName, String.Empty)
                     keyfigure.Add_Adapter_GUI(False, "Technik", 2, "bja", "[3] Bereich Energie")
