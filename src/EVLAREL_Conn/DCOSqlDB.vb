@@ -289,7 +289,7 @@ Namespace EVLAREL_Conn
 
                     ' Inserted only after the structural loop has finished. An OleDbException
                     ' earlier in the loop leaves the stored version unchanged.
-                    DataModel_Update_SetVersion("systemparam", GetVersionDate_DataModel_Application, yCurrentUser, yResultMessage)
+                    result = DataModel_Update_SetVersion("systemparam", GetVersionDate_DataModel_Application, yCurrentUser, yResultMessage)
 
                     ' Second pass, now against the new structure, still with the version read
                     ' before the update.
@@ -335,7 +335,8 @@ Namespace EVLAREL_Conn
                     End If
                 End If
             Catch ex As Exception
-
+                yResultMessage = "Datenmodell-Version konnte nicht in Datenbank eingetragen werden."
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
             End Try
             Return result
 
