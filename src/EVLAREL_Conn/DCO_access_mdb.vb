@@ -334,12 +334,13 @@ Namespace EVLAREL_Conn
             Try
                 For Each xDTD_Value As EVLAREL_Data.DataTableDefinition In ySL_DTD.Values
                     If xDTD_Value.ActiveDataSaving Then
-                        SaveFarm(xDTD_Value, myDS_Data, ySqlParamColl, yErrorMessage, yCountErrors, True)
+                        SaveFarm(xDTD_Value, myDS_Data, ySqlParamColl, yErrorMessage, yCountErrors, OverrideOldEntries)
                     End If
                 Next
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
             End Try
+            Return yCountErrors
         End Function
 
 
@@ -551,7 +552,10 @@ Namespace EVLAREL_Conn
                                     If Not xValueString = "NULL" Then xValueString = "'" & Replace(xValueString, "'", "''") & "'"
 
                                 Case GetType(System.Double).FullName
-                                    xValueString = "'" & Replace(xValueString, "'", "''") & "'"
+                                    If Not xValueString = "NULL" Then xValueString = "'" & Replace(xValueString, "'", "''") & "'"
+
+                                Case GetType(DateTime).FullName
+                                    If Not xValueString = "NULL" Then xValueString = "#" & CDate(xValueString).ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "#"
 
                                 Case Else
 
@@ -791,7 +795,10 @@ Namespace EVLAREL_Conn
                                     If Not xValueString = "NULL" Then xValueString = "'" & Replace(xValueString, "'", "''") & "'"
 
                                 Case GetType(System.Double).FullName
-                                    xValueString = "'" & Replace(xValueString, "'", "''") & "'"
+                                    If Not xValueString = "NULL" Then xValueString = "'" & Replace(xValueString, "'", "''") & "'"
+
+                                Case GetType(DateTime).FullName
+                                    If Not xValueString = "NULL" Then xValueString = "#" & CDate(xValueString).ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "#"
 
                                 Case Else
 
@@ -887,6 +894,7 @@ Namespace EVLAREL_Conn
                     If Not EVLAREL_Conn Is Nothing Then
                         Dim xOleDbCommand_DeleteOldEntries As New OleDb.OleDbCommand(xSql_DeleteOldEntries, EVLAREL_Conn)
                         Dim xReturnCount As Integer = xOleDbCommand_DeleteOldEntries.ExecuteNonQuery()
+                        xReturn = True
                     End If
 
                 End If
@@ -940,7 +948,7 @@ Namespace EVLAREL_Conn
                             Dim xDataTable_test As New DataTable
                             FillDataTable(xDataTable_test, xSql, True)
 
-                            If xDataTable_test.TableName = myDataTableKey Then
+                            If xDataTable_test.Columns.Count > 0 Then
                                 xTableExistent = True
                             Else
                                 xTableExistent = False
@@ -1195,7 +1203,7 @@ Namespace EVLAREL_Conn
             Try
                 SqlParameterConverter(SqlString, mySqlParameterCollection)
 
-                FillDataTable(myDataTable, SqlString, ImportDataTableSchema)
+                FillDataTable(myDataTable, SqlString, ImportDataTableSchema, ShowErrorMessage)
             Catch ex As Exception
                 If ShowErrorMessage Then
                     MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
@@ -1205,7 +1213,7 @@ Namespace EVLAREL_Conn
 
         Friend Overrides Sub FillDataTableBySqlSyntaxCollection(ByRef myDataTable As DataTable, ByVal SyntaxKey As String, ByVal ImportDataTableSchema As Boolean, Optional ByVal ShowErrorMessage As Boolean = False)
             Try
-                FillDataTable(myDataTable, MyBase.SqlSyntaxCollection.Item(SyntaxKey).SyntaxCode, ImportDataTableSchema)
+                FillDataTable(myDataTable, MyBase.SqlSyntaxCollection.Item(SyntaxKey).SyntaxCode, ImportDataTableSchema, ShowErrorMessage)
             Catch ex As Exception
                 If ShowErrorMessage Then
                     MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
@@ -1220,7 +1228,7 @@ Namespace EVLAREL_Conn
 
                 SqlParameterConverter(xSqlCommand, mySqlParameterCollection)
 
-                FillDataTable(myDataTable, xSqlCommand, ImportDataTableSchema)
+                FillDataTable(myDataTable, xSqlCommand, ImportDataTableSchema, ShowErrorMessage)
             Catch ex As Exception
                 If ShowErrorMessage Then
                     MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
