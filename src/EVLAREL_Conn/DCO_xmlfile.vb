@@ -103,23 +103,21 @@ Namespace EVLAREL_Conn
                 If yPathAndFileName.Length = 0 Then
                     MsgBox("Für das Speichern ist die Angabe eines Dateinamens notwendig. Dieser wurde bisher noch nicht angegeben.", MsgBoxStyle.Information, "Hinweis")
                 Else
-                    'Datei dateisystemseitig prüfen, ob sie bereits Existiert
-                    If My.Computer.FileSystem.FileExists(yPathAndFileName) Then
-                        My.Computer.FileSystem.DeleteFile(yPathAndFileName)
-                    End If
+                    Dim yTempFileName As String = yPathAndFileName & ".tmp"
 
                     ' The encryption names must match these Case labels exactly. Any other value
                     ' writes plain XML.
                     Select Case yFileEncoding
                         Case "FileEncoding_No"
-                            yDS_Data.WriteXml(yPathAndFileName)
+                            yDS_Data.WriteXml(yTempFileName)
                         Case "FileEndocing_AES"
-                            Encryption.Encrypt_AES_XMLFile(yPathAndFileName, yDS_Data, "YOUR_ENCRYPTION_KEY", False)
+                            Encryption.Encrypt_AES_XMLFile(yTempFileName, yDS_Data, "YOUR_ENCRYPTION_KEY", False)
                         Case "FileEncoding_DES"
-                            Encryption.Encrypt_DES_XMLFile(yPathAndFileName, yDS_Data, "YOUR_ENCRYPTION_KEY", False)
+                            Encryption.Encrypt_DES_XMLFile(yTempFileName, yDS_Data, "YOUR_ENCRYPTION_KEY", False)
                         Case Else
-                            yDS_Data.WriteXml(yPathAndFileName)
+                            yDS_Data.WriteXml(yTempFileName)
                     End Select
+                    ReplaceWithTempFile(yTempFileName, yPathAndFileName)
 
                     ' Callers can tell success by the returned path; an empty string means nothing
                     ' was written.
@@ -145,7 +143,7 @@ Namespace EVLAREL_Conn
                 'Datei dateisystemseitig prüfen, ob sie bereits existiert
                 If yPath.Length <= 0 Or yFileName.Length <= 0 Then
                     'kein Path und/oder Dateiname vorhanden -> muss Bediener erst auswählen
-                    Dim MySaveFileDialog As New SaveFileDialog
+                    Using MySaveFileDialog As New SaveFileDialog
                     With MySaveFileDialog
                         .Title = "Daten in Datei speichern"
                         .AddExtension = True
@@ -172,28 +170,32 @@ Namespace EVLAREL_Conn
                         xPathAndFileName = MySaveFileDialog.FileName
                         ' Forces the .britelor extension even when the user typed another one,
                         ' e.g. "farm.xml" becomes "farm.xml.britelor".
-                        If xPathAndFileName.EndsWith(".britelor") = False Then xPathAndFileName &= ".britelor"
+                        If xPathAndFileName.EndsWith(".britelor", StringComparison.OrdinalIgnoreCase) = False Then
+                            xPathAndFileName &= ".britelor"
+                            If My.Computer.FileSystem.FileExists(xPathAndFileName) AndAlso _
+                                MsgBox("Die Datei " & xPathAndFileName & " ist bereits vorhanden. Soll sie ersetzt werden?", _
+                                    MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Hinweis") <> MsgBoxResult.Yes Then Exit Function
+                        End If
                     Else
                         ' Cancelling returns an empty string and writes nothing.
                         Exit Function
                     End If
-                    MySaveFileDialog.Dispose()
+                    End Using
                 End If
 
-                If My.Computer.FileSystem.FileExists(xPathAndFileName) Then
-                    My.Computer.FileSystem.DeleteFile(xPathAndFileName)
-                End If
+                Dim xTempFileName As String = xPathAndFileName & ".tmp"
 
                 Select Case yFileEncoding
                     Case "FileEncoding_No"
-                        yDS_Data.WriteXml(xPathAndFileName)
+                        yDS_Data.WriteXml(xTempFileName)
                     Case "FileEndocing_AES"
-                        Encryption.Encrypt_AES_XMLFile(xPathAndFileName, yDS_Data, "YOUR_ENCRYPTION_KEY", False)
+                        Encryption.Encrypt_AES_XMLFile(xTempFileName, yDS_Data, "YOUR_ENCRYPTION_KEY", False)
                     Case "FileEncoding_DES"
-                        Encryption.Encrypt_DES_XMLFile(xPathAndFileName, yDS_Data, "YOUR_ENCRYPTION_KEY", False)
+                        Encryption.Encrypt_DES_XMLFile(xTempFileName, yDS_Data, "YOUR_ENCRYPTION_KEY", False)
                     Case Else
-                        yDS_Data.WriteXml(xPathAndFileName)
+                        yDS_Data.WriteXml(xTempFileName)
                 End Select
+                ReplaceWithTempFile(xTempFileName, xPathAndFileName)
 
                 SaveFarm = xPathAndFileName
             Catch ex As Exception
@@ -202,6 +204,13 @@ Namespace EVLAREL_Conn
 
         End Function
 
+
+        Private Shared Sub ReplaceWithTempFile(ByVal yTempFileName As String, ByVal yPathAndFileName As String)
+            If My.Computer.FileSystem.FileExists(yPathAndFileName) AndAlso File.Exists(yTempFileName) Then
+                My.Computer.FileSystem.DeleteFile(yPathAndFileName)
+            End If
+            File.Move(yTempFileName, yPathAndFileName)
+        End Sub
 
         Friend Overrides Function DataModel_Check(ByVal yDataTableKey_SystemTable As String, ByVal yVersionString_Target As String, ByRef yResultMessage As String) As Boolean
 
