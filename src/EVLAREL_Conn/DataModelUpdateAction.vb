@@ -39,7 +39,6 @@ Friend MustInherit Class DataModelUpdateAction
                 myMsg = myMsg & vbCrLf & vbCrLf & "Betrifft folgende Datenmodell-Versionen:  Von '" & Format(Me.GetRequiredVersionDataModel, "dd.MM.yyyy") & "' bis '" & Format(Me.GetMaxVersionDataModel, "dd.MM.yyyy") & "'"
 
                 myMsg = myMsg & vbCrLf & vbCrLf & "Grund: " & Me.GetInfoGrund
-                myMsg = myMsg & vbCrLf & vbCrLf & "Grund: " & Me.GetInfoGrund
                 myMsg = myMsg & vbCrLf & vbCrLf & "Ziel: " & Me.GetInfoZiel
                 myMsg = myMsg & vbCrLf & vbCrLf & "Vorgehen: " & Me.GetInfoVorgehen
                 myMsg = myMsg & vbCrLf
@@ -49,7 +48,7 @@ Friend MustInherit Class DataModelUpdateAction
                 MsgBox(myMsg, MsgBoxStyle.Information, "Update-Aktion " & Me.GetInfoDialogTitle)
 
                 'Aktion ausführen
-                Me.DoUpdateAction(yResultMessage, yDCO)
+                TryUpdateAction = Me.DoUpdateAction(yResultMessage, yDCO)
 
             End If
 
