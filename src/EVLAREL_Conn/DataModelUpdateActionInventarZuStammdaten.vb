@@ -9,10 +9,10 @@ Friend Class DataModelUpdateActionInventarZuStammdaten
     Private Shared vKey As String = "InventarJahresdatenZuStammdatenMigrieren"
     Private Shared vDialogTitle As String = "Inventar-Jahresdaten werden zu jahresunabhängigen Stammdaten"
     ''' <summary>
-    ''' CDate reads this dd.MM.yyyy text using the current culture.
+    ''' Built from year, month and day, so the current culture does not affect it.
     ''' </summary>
-    Private Shared vRequiredVersionDataModel As Date = CDate("01.07.2011")
-    Private Shared vMaxVersionDataModel As Date = CDate("02.08.2011")
+    Private Shared vRequiredVersionDataModel As Date = New Date(2011, 7, 1)
+    Private Shared vMaxVersionDataModel As Date = New Date(2011, 8, 2)
 
     Friend Overrides ReadOnly Property GetKey As String
         Get
@@ -129,6 +129,7 @@ Friend Class DataModelUpdateActionInventarZuStammdaten
 
                 Else
                     MsgBox("Unbekannter DataConnectionTyp (" & yDCO.Name_de & ") angefordert bei DataModelUpdateAktion: " & Me.GetInfoDialogTitle)
+                    myResult = -1
 
                 End If
 
@@ -143,7 +144,8 @@ Friend Class DataModelUpdateActionInventarZuStammdaten
                 End If
 
             Catch ex As Exception
-                ' Failures here return False without a message, unlike the outer catch.
+                ' Failures here show the message and return False.
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
                 DoUpdateAction = False
             End Try
 
