@@ -69,9 +69,9 @@ Friend Class ControlTagObjekt
                         Dim myDVO_Control As DVO_Control = CType(myDVO, DVO_Control)
                         If myDVO_Control.Control IsNot Nothing Then
 
-                            ' A DVO_Control without a GUI type throws here. The catch ends the
-                            ' whole pass, so the remaining controls keep their previous Tag.
-                            myDVO_Control.Control.Tag = New ControlTagObjekt(myDVO_Control.DataType_GUI.FullName, myDVO_Control.HelpingKey, myDVO_Control.OwningTableKey, myDVO_Control.Key)
+                            ' A DVO_Control without a GUI type gets an empty GUI type name, so
+                            ' the remaining controls are still tagged.
+                            myDVO_Control.Control.Tag = New ControlTagObjekt(If(myDVO_Control.DataType_GUI Is Nothing, String.Empty, myDVO_Control.DataType_GUI.FullName), myDVO_Control.HelpingKey, myDVO_Control.OwningTableKey, myDVO_Control.Key)
 
                         End If
                         myDVO_Control = Nothing

@@ -289,8 +289,8 @@ Namespace myData
 
         ''' <summary>
         ''' Overwrites every Tag it reaches. Entries that are not DVO_Control, and those whose
-        ''' control is Nothing, are skipped. The first exception, such as a Nothing DataType_GUI,
-        ''' shows a message and stops the loop, so controls not yet reached keep their old Tag.
+        ''' control is Nothing, are skipped. A DVO_Control without a GUI type gets an empty GUI
+        ''' type name, so the remaining controls are still tagged.
         ''' </summary>
         Friend Shared Sub Set_ControlTagObjekt_by_DTD(ByRef myDTD_List As SortedList(Of String, myDataTableDefinition))
             Try
@@ -300,7 +300,7 @@ Namespace myData
                             Dim ele_DVO_control As DVO_Control = CType(ele_dvo, DVO_Control)
                             If Not ele_DVO_control.Control Is Nothing Then
                                 ' The Tag stores the type's FullName as text, not the Type object.
-                                ele_DVO_control.Control.Tag = New ControlTagObjekt(ele_DVO_control.DataType_GUI.FullName, ele_DVO_control.HelpingKey, ele_DVO_control.OwningTableKey, ele_DVO_control.Key)
+                                ele_DVO_control.Control.Tag = New ControlTagObjekt(If(ele_DVO_control.DataType_GUI Is Nothing, String.Empty, ele_DVO_control.DataType_GUI.FullName), ele_DVO_control.HelpingKey, ele_DVO_control.OwningTableKey, ele_DVO_control.Key)
                             End If
                             ele_DVO_control = Nothing
                         End If
