@@ -8,6 +8,9 @@ Namespace EVLAREL_Data
 ''' </summary>
 Friend Class functions
 
+    ' Set by Action_DT_ExportToFile when writing the file did not succeed.
+    Private Shared ExportFailed As Boolean = False
+
 #Region "Datagrid Exportieren"
     ''' <summary>
     ''' Action: Überträgt die Daten aus einer DGV in eine neue DT bevor sie exportiert werden läßt
@@ -99,9 +102,9 @@ Friend Class functions
             Action_DT_ExportToFile(ypath, TempDT, seperator)
 
             ''Endmeldung
-            If ShowSuccessMessage Then
-                ' Action_DT_ExportToFile catches its own errors, so this message also appears
-                ' after a failed write, following that method's error box.
+            If ShowSuccessMessage And Not ExportFailed Then
+                ' Action_DT_ExportToFile catches its own errors and sets ExportFailed, so this
+                ' message appears only after a successful write.
                 MsgBox("Export abgeschlossen!" & vbCrLf & vbCrLf & "Sie finden die Exportdatei unter folgendem Pfad: " & ypath, MsgBoxStyle.Information, "Export abgeschlossen")
             End If
 
@@ -120,6 +123,7 @@ Friend Class functions
     ''' <remarks>Protection:FRIEND; Status:tested; Änderungen:keine</remarks>
     Friend Shared Sub Action_DT_ExportToFile(ByVal path As String, ByVal datatable As DataTable, ByVal seperator As Char)
 
+        ExportFailed = False
         Try
 
             ' False overwrites an existing file. Encoding.Default is the system ANSI code page, so
@@ -151,6 +155,7 @@ Friend Class functions
             End Using
 
         Catch ex As Exception
+            ExportFailed = True
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
         End Try
 

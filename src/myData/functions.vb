@@ -1,5 +1,7 @@
 Namespace myData
     Friend Class functions
+        ' Set by Action_DT_ExportToFile when writing the file did not succeed.
+        Private Shared ExportFailed As Boolean = False
         ''' <summary>
         ''' Export a DataGridView in a CSV-File
         ''' </summary>
@@ -66,7 +68,7 @@ Namespace myData
                     ydialog.Dispose()
                 End If
                 Action_DT_ExportToFile(ypath, localDT, seperator)
-                If ShowSuccessMessage = True Then MsgBox("Export abgeschlossen!" & vbNewLine & vbNewLine & "Sie finden die Exportdatei unter folgendem Pfad: " & ypath, MsgBoxStyle.Information, "Export abgeschlossen")
+                If ShowSuccessMessage = True And Not ExportFailed Then MsgBox("Export abgeschlossen!" & vbNewLine & vbNewLine & "Sie finden die Exportdatei unter folgendem Pfad: " & ypath, MsgBoxStyle.Information, "Export abgeschlossen")
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
             End Try
@@ -79,6 +81,7 @@ Namespace myData
         ''' <param name="seperator">define the seperator. Semikolon (;) is default in Deutschland</param>
         ''' <remarks></remarks>
         Friend Shared Sub Action_DT_ExportToFile(ByVal path As String, ByVal datatable As DataTable, ByVal seperator As Char)
+            ExportFailed = False
             Try
                 ' Overwrites any existing file. Encoding.Default is the system ANSI code page, not
                 ' UTF-8.
@@ -103,6 +106,7 @@ Namespace myData
                     Next
                 End Using
             Catch ex As Exception
+                ExportFailed = True
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
             End Try
         End Sub
