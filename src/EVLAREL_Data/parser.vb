@@ -33,6 +33,7 @@ Friend Class Parser
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
+            Return False
         End Try
 
         Return myBool
@@ -112,22 +113,23 @@ Friend Class Parser
                     myyyyy = Date.MinValue.Year.ToString
                     mm = Date.MinValue.Month.ToString
                     dd = Date.MinValue.Day.ToString
-                    ' Each part is taken only if the text is long enough. For example,
+                    ' Each part is taken from between the dots, if present. For example,
                     ' "24.12.2023" gives year "2023", month "12" and day "24".
-                    If myStr.Length >= 10 Then
-                        If myStr.Substring(6, 4) IsNot Nothing Then
-                            myyyyy = myStr.Substring(6, 4)
+                    Dim myParts As String() = myStr.Split("."c)
+                    If myParts.Length >= 3 AndAlso myParts(2).Length > 0 Then
+                        myyyyy = myParts(2)
+                        If myyyyy.Length > 4 Then
+                            myyyyy = myyyyy.Substring(0, 4)
+                        End If
+                        If myyyyy.Length <= 2 Then
+                            myyyyy = System.Globalization.CultureInfo.CurrentCulture.Calendar.ToFourDigitYear(CInt(myyyyy)).ToString
                         End If
                     End If
-                    If myStr.Length >= 6 Then
-                        If myStr.Substring(3, 2) IsNot Nothing Then
-                            mm = myStr.Substring(3, 2)
-                        End If
+                    If myParts.Length >= 2 AndAlso myParts(1).Length > 0 Then
+                        mm = myParts(1)
                     End If
-                    If myStr.Length >= 8 Then
-                        If myStr.Substring(0, 2) IsNot Nothing Then
-                            dd = myStr.Substring(0, 2)
-                        End If
+                    If myParts(0).Length > 0 Then
+                        dd = myParts(0)
                     End If
 
                     ' The parts are rebuilt year first, so "24.12.2023" is parsed as "2023.12.24"
@@ -175,6 +177,7 @@ Friend Class Parser
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
+            Return False
         End Try
 
         Return myBool
@@ -355,6 +358,7 @@ Friend Class Parser
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
+            Return False
         End Try
 
         Return myBool
