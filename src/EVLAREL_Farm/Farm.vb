@@ -95,14 +95,12 @@ Public Class Farm
             If (xBilanzZeitraum_StartDatum_Tag = -1 Or xBilanzZeitraum_StartDatum_Monat = -1) Then Return DateTime.MinValue
 
             If yIndividuellesBezugsjahr <> -1 Then
-                ' Builds text such as "01.07.2024" and parses it with the current culture's date
-                ' rules. A start of 29.02 in a year that is not a leap year cannot be parsed and
-                ' throws.
-                Dim xValue As String() = {GetBilanzZeitraum_StartDatum_Tag.ToString.PadLeft(2, "0"c), ".", GetBilanzZeitraum_StartDatum_Monat.ToString.PadLeft(2, "0"c), ".", yIndividuellesBezugsjahr.ToString()}
-                Return DateTime.Parse(String.Concat(xValue))
+                ' Builds the date from day, month and year, independent of the current culture. A
+                ' start of 29.02 in a year that is not a leap year falls on the last day of the
+                ' month.
+                Return New DateTime(yIndividuellesBezugsjahr, GetBilanzZeitraum_StartDatum_Monat, Math.Min(GetBilanzZeitraum_StartDatum_Tag, DateTime.DaysInMonth(yIndividuellesBezugsjahr, GetBilanzZeitraum_StartDatum_Monat)))
             Else
-                Dim xValue As String() = {GetBilanzZeitraum_StartDatum_Tag.ToString.PadLeft(2, "0"c), ".", GetBilanzZeitraum_StartDatum_Monat.ToString.PadLeft(2, "0"c), ".", GetCurrentBezugsjahr.ToString()}
-                Return DateTime.Parse(String.Concat(xValue))
+                Return New DateTime(GetCurrentBezugsjahr, GetBilanzZeitraum_StartDatum_Monat, Math.Min(GetBilanzZeitraum_StartDatum_Tag, DateTime.DaysInMonth(GetCurrentBezugsjahr, GetBilanzZeitraum_StartDatum_Monat)))
             End If
         End Get
     End Property
@@ -113,16 +111,14 @@ Public Class Farm
             If (xBilanzZeitraum_StartDatum_Tag = -1 Or xBilanzZeitraum_StartDatum_Monat = -1) Then Return DateTime.MinValue
 
             If yIndividuellesBezugsjahr <> -1 Then
-                Dim xValue As String() = {GetBilanzZeitraum_StartDatum_Tag.ToString.PadLeft(2, "0"c), ".", GetBilanzZeitraum_StartDatum_Monat.ToString.PadLeft(2, "0"c), ".", yIndividuellesBezugsjahr.ToString()}
                 Dim xStartDatum As DateTime
-                xStartDatum = DateTime.Parse(String.Concat(xValue))
+                xStartDatum = GetBilanzZeitraum_StartDatum(yIndividuellesBezugsjahr)
 
                 ' Minus one because the start day counts as the first day of the period.
                 Return xStartDatum.AddDays(GetBilanzZeitraum_Dauer_Tage - 1)
             Else
-                Dim xValue As String() = {GetBilanzZeitraum_StartDatum_Tag.ToString.PadLeft(2, "0"c), ".", GetBilanzZeitraum_StartDatum_Monat.ToString.PadLeft(2, "0"c), ".", GetCurrentBezugsjahr.ToString()}
                 Dim xStartDatum As DateTime
-                xStartDatum = DateTime.Parse(String.Concat(xValue))
+                xStartDatum = GetBilanzZeitraum_StartDatum()
 
                 Return xStartDatum.AddDays(GetBilanzZeitraum_Dauer_Tage - 1)
             End If
@@ -150,13 +146,13 @@ Public Class Farm
             xBilanzZeitraum_StartDatum_Tag = value.Day
             xBilanzZeitraum_StartDatum_Monat = value.Month
 
-            ' Raised before the year change, so listeners get the start date in the old reference
-            ' year. A year change then raises its own event.
-            RaiseEvent Changed_BilanzZeitraum_StartDatum(Me.GetBilanzZeitraum_StartDatum())
-
+            ' Raised after the year change, so listeners get the start date in the new reference
+            ' year. A year change raises its own event first.
             If yYearIsCorrect = True Then
                 Me.ChangeCurrentBezugsjahr = value.Year
             End If
+
+            RaiseEvent Changed_BilanzZeitraum_StartDatum(Me.GetBilanzZeitraum_StartDatum())
         End Set
     End Property
 
