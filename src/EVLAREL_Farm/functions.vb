@@ -168,7 +168,11 @@ Namespace EVLAREL_Farm
                     Next
                     ' Removes the trailing comma left by the loop, so 'x','y', becomes 'x','y'.
                     SlFarmsKeys = SlFarmsKeys.TrimEnd(CChar(","))
-                    SlFarmsKeys = "WHERE idfarm IN (" & SlFarmsKeys & ")"
+                    If SlFarmsKeys.Length = 0 Then
+                        SlFarmsKeys = "WHERE 1=0"
+                    Else
+                        SlFarmsKeys = "WHERE idfarm IN (" & SlFarmsKeys & ")"
+                    End If
                 End If
 
                 Dim sSql As String
@@ -422,6 +426,9 @@ Namespace EVLAREL_Farm
                 Next
 
                 yDGV.ClearSelection()
+                If yAutoSelectFirstItem And yDGV.Rows.Count > 0 Then
+                    yDGV.Rows(0).Selected = True
+                End If
 
             Catch ex As Exception
                 MsgBox(ex.Message.ToString, MsgBoxStyle.Exclamation, "Hinweis")
