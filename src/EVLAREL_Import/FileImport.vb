@@ -68,8 +68,8 @@ Namespace EVLAREL_Import
 
         Friend Sub AddSynonym(ByVal yColumnName As String, ByVal ySynonym As String)
             Try
-                ' An existing entry is kept, so the first synonym registered for a key wins.
-                If Not xSL_Synonyms.ContainsKey(yColumnName) Then xSL_Synonyms.Add(yColumnName, ySynonym)
+                ' An existing entry is kept, so the first key registered for a synonym wins.
+                If Not xSL_Synonyms.ContainsKey(ySynonym) Then xSL_Synonyms.Add(ySynonym, yColumnName)
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
             End Try
@@ -135,6 +135,7 @@ Namespace EVLAREL_Import
                     ' load fails afterwards.
                     yPathAndFileName = fD.FileName.Replace("\", "/")
                 Else
+                    fD.Dispose()
                     Exit Try
                 End If
                 Dim xPatFn As String = fD.FileName.Replace("\", "/")
@@ -164,7 +165,7 @@ Namespace EVLAREL_Import
                 Dim SpaltenNamen As SortedList(Of String, String) = New SortedList(Of String, String)
                 Dim DateSetImportierbarFound As Boolean = False
 
-                Dim SR As IO.StreamReader = IO.File.OpenText(xPatFn)
+                Using SR As IO.StreamReader = IO.File.OpenText(xPatFn)
 
                 ' The first line only defines the columns. It is then added as a grid row like
                 ' every other line, so grid row 1 holds the file's header texts. The synonym
@@ -203,18 +204,18 @@ Namespace EVLAREL_Import
                     End If
 
                     ' The array is sized to the header field count. A line with fewer fields
-                    ' leaves the rest Nothing. A line with more fields throws, which ends the
-                    ' whole load with False. A ';' inside a quoted value is split like any other.
+                    ' leaves the rest Nothing. Fields beyond the header are left out. A ';'
+                    ' inside a quoted value is split like any other.
                     Dim Werte(SpaltenNamen.Count - 1) As Object
                     Dim xIndex As Integer = 0
                     For Each xWert As String In xZeile.Split(xColumnDevider)
-                        Werte.SetValue(xWert, xIndex)
+                        If xIndex < Werte.Length Then Werte.SetValue(xWert, xIndex)
                         xIndex = xIndex + 1
                     Next
                     Dim xRowNr As Integer = yDgv.Rows.Add(Werte)
                     DateSetImportierbarFound = True
                 End While
-                SR.Close()
+                End Using
 
                 rRv = True
 
@@ -409,7 +410,7 @@ Namespace EVLAREL_Import
                         xMapKey = GetImport_ColumnKeys.Keys(GetImport_ColumnKeys.IndexOfValue(xHeaderText))
                     End If
 
-                    Dim fSZ As New EVLAREL_Import_00002(GetImport_ColumnKeys, GetImport_ColumnIndex, xHeaderText)
+                    Using fSZ As New EVLAREL_Import_00002(GetImport_ColumnKeys, GetImport_ColumnIndex, xHeaderText)
                     Select Case fSZ.ShowDialog
                         Case Windows.Forms.DialogResult.OK
                             'einen vorhandenen Mapping-Eintrag auf die aktuelle HeaderText-Spalte entfernen
@@ -457,7 +458,7 @@ Namespace EVLAREL_Import
                             Exit Sub
                     End Select
 
-                    fSZ.Dispose()
+                    End Using
                 End If
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
