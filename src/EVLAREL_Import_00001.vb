@@ -64,16 +64,18 @@ Public Class EVLAREL_Import_00001
         '
         Try
             '
+            If xFileImportObject Is Nothing Then
+                Close()
+                Exit Sub
+            End If
+            '
             sImportDateiName = String.Empty
             ' Close does not leave this method, so the steps below still run after a cancelled
             ' file choice.
-            If EVLAREL_Import.FileImport.Aktion_LoadFileToDgv_Preview(DataGridView_Importdatei, True, True, String.Empty) = False Then
+            If EVLAREL_Import.FileImport.Aktion_LoadFileToDgv_Preview(DataGridView_Importdatei, True, True, sImportDateiName) = False Then
                 'keine Datei zum Import ausgewählt (Abbruch)
                 Close()
             Else
-                ' Set once the file has been read into the preview, so GetDataImported does not
-                ' report whether rows have reached the dataset.
-                xDataImported = True
                 Me.ToolStripStatusLabel_ImportDateiName.Text = sImportDateiName
             End If
             '
@@ -130,9 +132,9 @@ Public Class EVLAREL_Import_00001
                 xFileImportObject.Aktion_SetImportColumns_by_DefaultSynonyms(DataGridView_Importdatei)
                 ' The title shows the key of the target table.
                 Text = "Datei-Import:  [" & xFileImportObject.GetImportDataTableKey & "]"
+                '
+                xFileImportObject.GetImport_ColumnIndex.Clear() 'einzig sinnvolle Nutzung, Nothings sind nicht gültig
             End If
-            '
-            xFileImportObject.GetImport_ColumnIndex.Clear() 'einzig sinnvolle Nutzung, Nothings sind nicht gültig
             '
         Catch ex As Exception
             MsgBox(ex.Message, 48, "Hinweis")
@@ -245,7 +247,7 @@ Public Class EVLAREL_Import_00001
         Try
             '
             'Daten aus dem Importdatei-Vorschau-DGV in das DataSet übertragen
-            xFileImportObject.Aktion_Load_DgvPreview_ToDataSet(DataGridView_Importdatei, GetDS_Data, GetDataTableDefinition, CheckBox_Details_DoNotImportFirstDataRow.Checked)
+            xDataImported = xFileImportObject.Aktion_Load_DgvPreview_ToDataSet(DataGridView_Importdatei, GetDS_Data, GetDataTableDefinition, CheckBox_Details_DoNotImportFirstDataRow.Checked)
             DialogResult = Windows.Forms.DialogResult.OK
             Close()
             '
