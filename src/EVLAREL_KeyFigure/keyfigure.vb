@@ -317,7 +317,7 @@ Namespace EVLAREL_KeyFigure
                 If Me.GetAdapterGUI Is Nothing = False Then
                     Return Me.GetAdapterGUI.GetKeyFigureDialog_Visible
                 Else
-                    Return String.Empty
+                    Return False
                 End If
             End Get
         End Property
@@ -343,7 +343,7 @@ Namespace EVLAREL_KeyFigure
                 If Me.GetAdapterGUI Is Nothing = False Then
                     Return Me.GetAdapterGUI.GetNachkommastellen
                 Else
-                    Return String.Empty
+                    Return 0
                 End If
             End Get
         End Property
@@ -373,7 +373,7 @@ Namespace EVLAREL_KeyFigure
                 If Me.GetAdapterBewertung Is Nothing = False Then
                     Return Me.GetAdapterBewertung.GetKostentraeger_ist
                 Else
-                    Return String.Empty
+                    Return False
                 End If
             End Get
         End Property
@@ -386,7 +386,7 @@ Namespace EVLAREL_KeyFigure
                 If Me.GetAdapterBewertung Is Nothing = False Then
                     Return Me.GetAdapterBewertung.GetKostentraeger_EUR_WerteFaktor
                 Else
-                    Return String.Empty
+                    Return 0
                 End If
             End Get
         End Property
@@ -412,7 +412,7 @@ Namespace EVLAREL_KeyFigure
                 If Me.GetAdapterBewertung Is Nothing = False Then
                     Return Me.GetAdapterBewertung.GetFilterKriterium_ist
                 Else
-                    Return String.Empty
+                    Return False
                 End If
             End Get
         End Property
@@ -1306,7 +1306,7 @@ Namespace EVLAREL_KeyFigure
                 ' pt, and all other rows use myBackColor_Disabled in regular 8 pt. All rows use a
                 ' monospace font.
                 If aDGVRowIndex <> -1 Then
-                    If (yParameter.Length = 0) And yDetail.Length = 0 Then
+                    If (yParameter.Length = 0) And myDetailInhalt.Length = 0 Then
                         'disabled
                         With yDGV.Rows(aDGVRowIndex).DefaultCellStyle
                             .BackColor = myBackColor_Normal
