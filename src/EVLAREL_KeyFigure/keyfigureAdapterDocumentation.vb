@@ -158,7 +158,7 @@ Namespace EVLAREL_KeyFigure
 				With yRTB
 					.Clear()
 					For Each xKey As String In xMessages.Keys
-						iMsg *= 1
+						iMsg += 1
 						Dim xMsg As keyfigureMessage = xMessages(xKey)
 						If xMsg.GetErrorTypeName = yKFAD_ErrorTypeName Then
 							iRead += 1
