@@ -328,7 +328,9 @@ Friend Class keyfigureAdapterGetValue_MeasuredValue_Template
                         ' appended.
                         For Each vWhereKondition As String In vSQL_Where.Values
                             vSQL_String = vSQL_String & " " & vWhereKondition & " AND"
-                        Next : vSQL_String = vSQL_String.TrimEnd("D").TrimEnd("N").TrimEnd("A") & ";"
+                        Next
+                        If vSQL_Where.Count > 0 Then vSQL_String = vSQL_String.TrimEnd("D").TrimEnd("N").TrimEnd("A")
+                        vSQL_String = vSQL_String & ";"
 
                         'Lesender SQL-Zugriff
                         yAdapterDocumentation.Add_Message(New keyfigureMessage_SQL_Zugriff("[" & yKeyFigureKey & "] " & vSQL_String))
@@ -418,7 +420,8 @@ Friend Class keyfigureAdapterGetValue_MeasuredValue_Template
         Return Nothing
     End Function
     ''' <summary>
-    ''' Turns a constraint key into an SQL literal. Numbers use ToString with the current culture.
+    ''' Turns a constraint key into an SQL literal. Numbers use ToString with the current culture,
+    ''' except Double and Single, which use the invariant culture.
     ''' Strings are quoted with single quotes doubled, so O'Brien gives 'O''Brien'. Dates become
     ''' 'dd.MM.yyyy HH:mm:ss'. A Nothing key returns False and leaves yConstraintKey_String
     ''' unchanged, so callers use the text only when True comes back.
@@ -445,9 +448,9 @@ Friend Class keyfigureAdapterGetValue_MeasuredValue_Template
                         yConstraintKey_String = yConstraintKey.ToString : vParseCorrect = True
 
                     Case GetType(Double).FullName     'Double
-                        yConstraintKey_String = yConstraintKey.ToString : vParseCorrect = True
+                        yConstraintKey_String = CDbl(yConstraintKey).ToString(System.Globalization.CultureInfo.InvariantCulture) : vParseCorrect = True
                     Case GetType(Single).FullName    'Single
-                        yConstraintKey_String = yConstraintKey.ToString : vParseCorrect = True
+                        yConstraintKey_String = CSng(yConstraintKey).ToString(System.Globalization.CultureInfo.InvariantCulture) : vParseCorrect = True
                     Case GetType(System.DateTime).FullName   'DateTime
                         yConstraintKey_String = "'" & Format(yConstraintKey, "dd.MM.yyyy HH:mm:ss") & "'" : vParseCorrect = True
                     Case GetType(System.DateTime).FullName   'DateTime
@@ -500,10 +503,8 @@ Friend Class keyfigureAdapterGetValue_MeasuredValue_Template
             Dim vDS_memory As System.Data.DataSet = yEVLAREL_ModuleObject.GetDataSet  'Quelldaten im Arbeitsspeicher
             Dim vDS_db As System.Data.DataSet = yEVLAREL_ModuleObject.GetDataSet   'Quelldaten in Datenbank
 
-            ' Both checks read the module's DataSet. A module without a DataSet therefore skips
-            ' every table here, including one just filled by SQL.
-            If vDS_memory Is Nothing Then GoTo ExitSub
-            If vDS_db Is Nothing Then GoTo ExitSub
+            ' Both read the module's DataSet. Without one, list references cannot be resolved,
+            ' but the rows of yDT, including rows just filled by SQL, are still processed.
 
             ' The definition is looked up with an empty second key here, not with the caller's
             ' Bewertungsansatz key.
@@ -626,6 +627,7 @@ Friend Class keyfigureAdapterGetValue_MeasuredValue_Template
                             End Select
 
                         Catch ex As Exception
+                            vDataRowsCanBeUsed = False
                             yAdapterDocumentation.Add_Message(New keyfigureMessage_Error("[" & yKeyFigureKey & "] Abbruch.. ..Verarbeitung im Arbeitsspeicher (Filter):" & ex.Message))
                         End Try
                     End If
@@ -867,14 +869,15 @@ Friend Class keyfigureAdapterGetValue_MeasuredValue_Template
                             Dim vValue As Double = Nothing
                             Dim vValueLength As Integer = Nothing
 
-                            ' With a formula only the Double accumulator is fed, whatever the key
-                            ' figure's data type. An Int32 or String key figure that uses a
-                            ' formula therefore keeps its accumulator at 0 or empty. The result is
+                            ' With a formula the Double accumulator is fed, and for an Int32 key
+                            ' figure also the Long accumulator with the rounded value. A String key
+                            ' figure that uses a formula therefore keeps its accumulator empty. The result is
                             ' turned into text and parsed back, so it carries only the digits that
                             ' Double.ToString writes.
                             Dim vCalcValue As Double = vTerm.Value()
                             If Double.TryParse(vCalcValue.ToString, vValue) Then
                                 yVal_Dbl = yVal_Dbl + vValue
+                                If vKeyFigureDefinition.GetDataTypeName() = GetType(Int32).FullName Then yVal_Int = yVal_Int + CLng(vValue)
                             End If
 
                         End If
