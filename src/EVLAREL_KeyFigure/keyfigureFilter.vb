@@ -54,10 +54,10 @@ Namespace EVLAREL_KeyFigure
 
         Dim xKeyFigureKey As String = String.Empty
         ''' <summary>
-        ''' The default is 31 December of the current year, parsed from text with the current
-        ''' culture. The constructor always replaces it.
+        ''' The default is 31 December of the current year, built from its year, month and day
+        ''' parts. The constructor always replaces it.
         ''' </summary>
-        Dim xBezugsjahrEnddatum As Date = CDate("31.12." & Now.Year.ToString)
+        Dim xBezugsjahrEnddatum As Date = New Date(Now.Year, 12, 31)
         Dim xOperatorKey As String = String.Empty
         Dim xValue As String = String.Empty
 
