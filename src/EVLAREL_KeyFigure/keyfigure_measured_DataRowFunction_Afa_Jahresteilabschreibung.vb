@@ -161,12 +161,12 @@ Namespace EVLAREL_KeyFigure
 
                     'Konvertierungsfunktionen testen...
                     xAnschaffungsdatum = Now
-                    ' TryParse overwrites these placeholders; it reads the dd.MM.yyyy text under
-                    ' the current culture.
+                    ' TryParseExact overwrites these placeholders; it reads the dd.MM.yyyy text
+                    ' independent of the current culture.
                     xBewertungsEnddatum = Now
 
                     'Anschaffungsdatum prüfen...
-                    If Not DateTime.TryParse(xAnschaffungsdatum_txt, xAnschaffungsdatum) Then
+                    If Not DateTime.TryParseExact(xAnschaffungsdatum_txt, "dd.MM.yyyy", System.Globalization.CultureInfo.InvariantCulture, System.Globalization.DateTimeStyles.None, xAnschaffungsdatum) Then
                         ' An unreadable date ends with share 0 and a message appended to
                         ' yErrorMessage.
                         yErrorMessage &= "DataRowFuntion: 'Afa-Jahresteilabschreibung' in Tabelle 'Inventar': " & _
@@ -175,7 +175,7 @@ Namespace EVLAREL_KeyFigure
                     End If
 
                     'Bewertungsdatum prüfen...
-                    If Not DateTime.TryParse(xBewertungsEnddatum_txt, xBewertungsEnddatum) Then
+                    If Not DateTime.TryParseExact(xBewertungsEnddatum_txt, "dd.MM.yyyy", System.Globalization.CultureInfo.InvariantCulture, System.Globalization.DateTimeStyles.None, xBewertungsEnddatum) Then
                         yErrorMessage &= "DataRowFuntion: 'Afa-Jahresteilabschreibung' in Tabelle 'Inventar': " & _
                                          "Ausgangswert Bewertungsdatum nicht lesbar!"
                         Return xResult
