@@ -130,9 +130,8 @@ Public Class EVLAREL_KeyFigure_GUI_00001
             TextBox_Auswahlregel_3_Grenzwert.Visible = False
             CheckBox_Gruppe_Auswahlregel_Und_Oder.Visible = False
             GroupBox_Gruppe_Auswahlregel_Und_oder.Visible = False
-            ' Same culture-dependent parse as when rules are collected; the reference date starts
-            ' at 31 December of the current year.
-            DateTimePicker_Gruppe_Auswahlregel_BezugsjahrEnddatum.Value = CDate("31.12." & Now.Date.Year.ToString)
+            ' The reference date starts at 31 December of the current year.
+            DateTimePicker_Gruppe_Auswahlregel_BezugsjahrEnddatum.Value = New Date(Now.Date.Year, 12, 31)
 
             AddHandler ToolStripButton_Exit.Click, AddressOf Eventhandler_ToolStripButton_Exit_Click
             AddHandler ToolStripButton_RegelAnwenden.Click, AddressOf Eventhandler_ToolStripButton_RegelAnwenden_Click
@@ -177,6 +176,8 @@ Public Class EVLAREL_KeyFigure_GUI_00001
     Private Sub Eventhandler_ToolStripButton_RegelAnwenden_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
             'Werte auslesen in Liste
+            GetKeyfigureFilterObjects.Clear()
+            GetSelectedFarmKeys.Clear()
             Aktion_Auswahlregel_AuslesenUndCodieren(GetKeyfigureFilterObjects)
             'Get SortedList<string,farmkey>
             Aktion_Auswahlregel_Anwenden(GetKeyfigureFilterObjects, GetSelectedFarmKeys)
@@ -363,9 +364,7 @@ Public Class EVLAREL_KeyFigure_GUI_00001
             Dim xKeyFigure As String = String.Empty
             Dim xOperator As String = String.Empty
             Dim xGrenzwert As String = String.Empty
-            ' CDate parses with the current culture, so "31.12.<year>" needs a culture that reads
-            ' day before month.
-            Dim xBezugsjahrEnddatum As Date = CDate("31.12." & Now.Year.ToString)
+            Dim xBezugsjahrEnddatum As Date = New Date(Now.Year, 12, 31)
             ' #12:00:00 AM# is the default Date value. Only a different picker value replaces the
             ' year-end default.
             If DateTimePicker_Gruppe_Auswahlregel_BezugsjahrEnddatum.Value <> #12:00:00 AM# Then
@@ -479,7 +478,7 @@ Public Class EVLAREL_KeyFigure_GUI_00001
             ' The flag is True only when UND is selected. ODER, or neither button, passes False.
             EVLAREL_ModuleObject.Get_Farmkeys_byFilterKriteria(ySL_KeyfigureFilterObjects, ySL_FarmKeys, RadioButton_Gruppe_Auswahlregel_UND.Checked)
         Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Hinweis")
+            Throw
         End Try
     End Sub
 
