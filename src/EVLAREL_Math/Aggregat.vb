@@ -499,6 +499,7 @@ Namespace EVLAREL_Math
                                 vDT_Index += 1
                             End If
                         Next vDataRow
+                        ReDim Preserve vMedianArray(vDT_Index - 1)
 
                         vRet = Calc_Median(vMedianArray, yFehlerbericht)
                     End If
@@ -613,6 +614,7 @@ Namespace EVLAREL_Math
                                 vDT_Index += 1
                             End If
                         Next vDataRow
+                        ReDim Preserve vQuartil_unteres_Array(vDT_Index - 1)
 
                         ' An index beyond the sorted array, as with a single value, throws inside
                         ' Calc_Quartil_unteres. The Catch below turns it into a report line and
@@ -656,7 +658,7 @@ Namespace EVLAREL_Math
                     vUboundMinusLbound_Div4_Vorstelle = vUboundMinusLbound_IntDiv4 + 1
                     ' For ten values, 2.5 leaves vRest 0.5, so the neighbours at indices 2 and 3
                     ' get weight 0.5 each. Values 30 and 40 give 35.
-                    vQuartil_unteres = NumericArray(x) * vRest + NumericArray(vUboundMinusLbound_Div4_Vorstelle) * (1 - vRest)
+                    vQuartil_unteres = NumericArray(x) * (1 - vRest) + NumericArray(vUboundMinusLbound_Div4_Vorstelle) * vRest
                 End If
 
                 Return vQuartil_unteres
@@ -706,6 +708,7 @@ Namespace EVLAREL_Math
                                 vDT_Index += 1
                             End If
                         Next vDataRow
+                        ReDim Preserve vQuartil_oberes_Array(vDT_Index - 1)
 
                         ' An index beyond the sorted array, as with a single value, throws inside
                         ' Calc_Quartil_oberes. The Catch below turns it into a report line and the
@@ -742,11 +745,12 @@ Namespace EVLAREL_Math
                     x = vUboundMinusLbound_IntDiv4 * 3
                     vQuartil_oberes = NumericArray(x)
                 Else '1-REST + REST wenn 1.25 = 0.25 +1 also ist größer als 1 built ich so: 0.75 + 0.25
-                    x = vUboundMinusLbound_IntDiv4 * 3
-                    vUboundMinusLbound_Div4_Vorstelle = vUboundMinusLbound_IntDiv4 * 3 + 1
-                    ' For ten values, indices 6 and 7 get weight 0.5 each. Values 70 and 80 give
-                    ' 75.
-                    vQuartil_oberes = NumericArray(x) * vRest + NumericArray(vUboundMinusLbound_Div4_Vorstelle) * (1 - vRest)
+                    x = CLng(Int(vUboundMinusLbound_Div4 * 3))
+                    vUboundMinusLbound_Div4_Vorstelle = x + 1
+                    If vUboundMinusLbound_Div4_Vorstelle > UBound(NumericArray) AndAlso vUboundMinusLbound > 1 Then vUboundMinusLbound_Div4_Vorstelle = x
+                    ' For ten values, indices 7 and 8 get weight 0.5 each. Values 80 and 90 give
+                    ' 85.
+                    vQuartil_oberes = NumericArray(x) * (1 - (vUboundMinusLbound_Div4 * 3 - x)) + NumericArray(vUboundMinusLbound_Div4_Vorstelle) * (vUboundMinusLbound_Div4 * 3 - x)
                 End If
 
                 Return vQuartil_oberes
