@@ -24,7 +24,7 @@ Class Parser
         End Sub
 
         ''' <summary>
-        ''' Splits at the first operator found, trying + before -, * and /, so the last one tried
+        ''' Splits at the first + or *, or the last - or /, trying + before -, * and /, so the last one tried
         ''' binds tightest: "1+2*3" becomes Addition("1", "2*3") and evaluates to 7.
         ''' </summary>
         Public Shared Function Split(ByVal t As String) As Term
@@ -74,11 +74,11 @@ Class Parser
                 If offset = 0 Then
                     r = 1
                 End If
-                offset = t.IndexOf("+", r)
+                offset = OperatorIndex(t, "+"c, r, False)
                 If offset > 0 Then
                     Return New Addition(t.Substring(0, offset), t.Substring(offset + 1))
                 End If
-                offset = t.IndexOf("-", r)
+                offset = OperatorIndex(t, "-"c, r, True)
                 If offset > 0 Then
                     Return New Subtraction(t.Substring(0, offset), t.Substring(offset + 1))
                 End If
@@ -86,7 +86,7 @@ Class Parser
                 If offset > 0 Then
                     Return New Multiplication(t.Substring(0, offset), t.Substring(offset + 1))
                 End If
-                offset = t.IndexOf("/", r)
+                offset = t.LastIndexOf("/")
                 If offset > 0 Then
                     Return New Division(t.Substring(0, offset), t.Substring(offset + 1))
                 End If
@@ -97,6 +97,18 @@ Class Parser
             End Try
 
             Return New Variable(t)
+        End Function
+
+        ' Finds the first (or last) op that is an operator, not a sign after *, / or an exponent E.
+        Private Shared Function OperatorIndex(ByVal t As String, ByVal op As Char, ByVal r As Integer, ByVal last As Boolean) As Integer
+            Dim found As Integer = -1
+            For i As Integer = r To t.Length - 1
+                If t(i) = op AndAlso i > 0 AndAlso "*/E".IndexOf(t(i - 1)) < 0 Then
+                    found = i
+                    If Not last Then Exit For
+                End If
+            Next
+            Return found
         End Function
 
         ' This is a public method meaning it is accessible by anyone
