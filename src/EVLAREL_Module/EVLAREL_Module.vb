@@ -141,13 +141,10 @@ Namespace EVLAREL_Module
             RaiseEvent Changed_CurrentFarmKey(xCurrentFarm.GetKey)
         End Sub
         ''' <summary>
-        ''' When the user changes, Changed_CurrentUser is raised twice. The first time,
-        ''' GetCurrentUser still returns the previous user. Passing the same user raises it once.
+        ''' Changed_CurrentUser is raised once, after GetCurrentUser already returns the new user.
+        ''' Passing the same user raises it once as well.
         ''' </summary>
         Friend Sub ChangeCurrentUser(ByVal yUser As User)
-            If (xCurrentUser IsNot yUser) Then
-                RaiseEvent Changed_CurrentUser(yUser)
-            End If
             xCurrentUser = yUser
             RaiseEvent Changed_CurrentUser(xCurrentUser)
         End Sub
@@ -301,9 +298,12 @@ Namespace EVLAREL_Module
         End Property
         Friend WriteOnly Property ChangeDataConnectionObject() As DCO
             Set(ByVal value As DCO)
-                ' The value is stored as the MDB connection. A value of any other DCO type throws
-                ' InvalidCastException; Nothing is accepted.
-                xDataConnection_MDB = DirectCast(value, DCO_access_mdb)
+                ' The value is stored as the generic connection. An MDB value or Nothing is also
+                ' stored as the MDB connection.
+                xDataConnectionObject = value
+                If (value Is Nothing) OrElse (TypeOf value Is DCO_access_mdb) Then
+                    xDataConnection_MDB = DirectCast(value, DCO_access_mdb)
+                End If
                 RaiseEvent Changed_DataConnectionObject(value)
             End Set
         End Property
@@ -381,7 +381,7 @@ Namespace EVLAREL_Module
         ''' <summary>
         ''' Creates a group row and returns its new id as text. The new id is the highest numeric id
         ''' found plus one. Ids that are null or do not parse as Integer are ignored: ids "3", "7"
-        ''' and "x" give 8. An empty string is returned when the table has no rows, when the insert
+        ''' and "x" give 8. An empty table gives id 1. An empty string is returned when the insert
         ''' does not affect exactly one row, or on an exception.
         ''' </summary>
         Friend Function GetGroup_AddNewGroup(ByVal yDefaultGroupName As String, Optional ByVal yGroupRegion As String = "", Optional ByVal yGroupAnmerkung As String = "") As String
@@ -400,9 +400,6 @@ Namespace EVLAREL_Module
                 If (xDataTable Is Nothing) Then
                     Return String.Empty
                 Else
-                    If (xDataTable.Rows.Count = 0) Then
-                        Return String.Empty
-                    Else
                         Dim xI As Integer = 0
                         For Each xR As DataRow In xDataTable.Rows
                             If Not (xR.IsNull("maxid")) Then
@@ -454,7 +451,6 @@ Namespace EVLAREL_Module
                             MsgBox("Beim Erstellen der Gruppe ist ein Fehler aufgetreten!", MsgBoxStyle.Exclamation, "Hinweis")
                             Return String.Empty
                         End If
-                    End If
                 End If
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
