@@ -36,7 +36,7 @@ Partial Public Class TorveTro_00001
     ''' <remarks>Update with every APP-version</remarks>
     Friend ReadOnly Property GetVersionCurrent_Application As Date
         Get
-            Return CDate("24.08.2015")
+            Return #8/24/2015#
         End Get
     End Property
     ''' <summary>
@@ -47,7 +47,7 @@ Partial Public Class TorveTro_00001
     ''' <remarks>Update with every change of Data-Model</remarks>
     Friend ReadOnly Property GetVersionCurrent_DataModel As Date
         Get
-            Return CDate("24.08.2015")
+            Return #8/24/2015#
         End Get
     End Property
 

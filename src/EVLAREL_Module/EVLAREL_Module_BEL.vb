@@ -36,22 +36,22 @@ Partial Friend Class EVLAREL_Module_BEL
     'VersionStart soll die erste Verion dieses Programmcodes repräsentieren
     Private Shared vKey As String = "EVLAREL_Module_BEL"
     ''' <summary>
-    ''' These dates are written as strings and become Date values when the class is first used,
-    ''' converted with the current culture's date format.
+    ''' These dates are written as Date literals (month/day/year), which do not depend on the
+    ''' current culture's date format.
     ''' </summary>
-    Friend Shared vVersion As Date = "18.08.2011"
+    Friend Shared vVersion As Date = #8/18/2011#
     'Auf Grund von Versions+änderungen zu ändernde ausgewählte Dates zum Steuern von Abläufen bzw Anpassungen 
-    Private Shared vVersionCurrent_Application As Date = "01.11.2011" '== Current Version des Programmcodes
+    Private Shared vVersionCurrent_Application As Date = #11/1/2011# '== Current Version des Programmcodes
     ''' <summary>
     ''' This date is handed to the base class apart from the application date. Following the note
     ''' above, raise it when the data model changes.
     ''' </summary>
-    Private Shared vVersionCurrent_DataModel As Date = "05.11.2011" '== Current Version des Datenmodells
+    Private Shared vVersionCurrent_DataModel As Date = #11/5/2011# '== Current Version des Datenmodells
     ''' <summary>
     ''' The texts keep their own date, so it can remain at the start version while the program and
     ''' data model advance.
     ''' </summary>
-    Private Shared vVersionCurrent_KeyFigures As Date = "18.08.2011" '== Current Version der Key-Figures für Framework-Texte und Lable-Texte
+    Private Shared vVersionCurrent_KeyFigures As Date = #8/18/2011# '== Current Version der Key-Figures für Framework-Texte und Lable-Texte
 
     '########################################################################################################
     ' ----------- Categorie (3) -- Testversionen  #############################################################

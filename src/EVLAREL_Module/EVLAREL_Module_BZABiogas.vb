@@ -36,22 +36,22 @@ Partial Friend Class EVLAREL_Module_BZABiogas
     'VersionStart soll die erste Verion dieses Programmcodes repräsentieren
     Private Shared vKey As String = "EVLAREL_Module_BZABiogas"
     ''' <summary>
-    ''' These date values are given as strings and converted to Date when the class is first used,
-    ''' following the current culture's date format.
+    ''' These dates are written as Date literals (month/day/year), which do not depend on the
+    ''' current culture's date format.
     ''' </summary>
-    Friend Shared vVersion As Date = "18.08.2011"
+    Friend Shared vVersion As Date = #8/18/2011#
     'Auf Grund von Versions+änderungen zu ändernde ausgewählte Dates zum Steuern von Abläufen bzw Anpassungen 
-    Private Shared vVersionCurrent_Application As Date = "01.11.2011" '== Current Version des Programmcodes
+    Private Shared vVersionCurrent_Application As Date = #11/1/2011# '== Current Version des Programmcodes
     ''' <summary>
     ''' This date goes to the base class separately from the application date. Per the note above,
     ''' change it when the data model changes.
     ''' </summary>
-    Private Shared vVersionCurrent_DataModel As Date = "05.11.2011" '== Current Version des Datenmodells
+    Private Shared vVersionCurrent_DataModel As Date = #11/5/2011# '== Current Version des Datenmodells
     ''' <summary>
     ''' The texts have their own version date, so it can stay at the start date while the program
     ''' and data model move on.
     ''' </summary>
-    Private Shared vVersionCurrent_KeyFigures As Date = "18.08.2011" '== Current Version der Key-Figures für Framework-Texte und Lable-Texte
+    Private Shared vVersionCurrent_KeyFigures As Date = #8/18/2011# '== Current Version der Key-Figures für Framework-Texte und Lable-Texte
 
     '########################################################################################################
     ' ----------- Categorie (3) -- Testversionen  #############################################################
