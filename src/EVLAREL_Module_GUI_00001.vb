@@ -419,7 +419,7 @@ Public Class EVLAREL_Module_GUI_00001
 
             If yDefaultXmlFilePathAndName.Length = 0 Then
 
-                Dim widato As OpenFileDialog = New OpenFileDialog
+                Using widato As OpenFileDialog = New OpenFileDialog
                 With widato
                     .Multiselect = False
                     .CheckFileExists = True
@@ -444,7 +444,7 @@ Public Class EVLAREL_Module_GUI_00001
                     GoTo Ende
                 End If
 
-                widato.Dispose()
+                End Using
 
             End If
 
@@ -516,7 +516,7 @@ Public Class EVLAREL_Module_GUI_00001
                                                   Me.EVLAREL_ModuleObject.GetCurrentUser.GetMandantenEinschraenkung, xAnzahl_Forbidden_Farms)
             End If
 
-            Label_Hinweis_Inhalt.Text = "Hinweis: Die Datei enthält " & Me.GetSortedList_DataTableNames.Count.ToString() & " Tabellen mit Daten zu " & Me.GetSortedList_Farms.Count.ToString() & " Mandant(en), zu " & Me.GetSortedList_Groups.Count.ToString() & " Gruppe(n) und zu " & Me.GetSortedList_Years.Count.ToString() & " Abrechnungsjahr(e)!"
+            Label_Hinweis_Inhalt.Text = "Hinweis: Die Datei enthält " & Me.GetDataSet.Tables.Count.ToString() & " Tabellen mit Daten zu " & Me.GetSortedList_Farms.Count.ToString() & " Mandant(en), zu " & Me.GetSortedList_Groups.Count.ToString() & " Gruppe(n) und zu " & Me.GetSortedList_Years.Count.ToString() & " Abrechnungsjahr(e)!"
 
             ComboBox_Regel_Mandant_Importdatei.Items.Clear()
             ComboBox_Regel_Jahr_Importdatei.Items.Clear()
@@ -547,8 +547,9 @@ Public Class EVLAREL_Module_GUI_00001
             AddHandler ComboBox_Regel_Jahr_Importdatei.SelectedIndexChanged, AddressOf Eventhandler_ComboBox_Regel_Jahr_Importdatei_SelectedIndexChanged
 
             ' Selecting index 0 raises SelectedIndexChanged and sets the Importdatei number. When
-            ' the list is empty, no event fires and the Importdatei values are left as they were.
-            If Me.ComboBox_Regel_Mandant_Importdatei.Items.Count > 0 Then ComboBox_Regel_Mandant_Importdatei.SelectedIndex = 0
+            ' the client list is empty, no event fires and the Importdatei number is cleared here.
+            ' When the year list is empty, the Importdatei year is left as it was.
+            If Me.ComboBox_Regel_Mandant_Importdatei.Items.Count > 0 Then ComboBox_Regel_Mandant_Importdatei.SelectedIndex = 0 Else SetMandant_Importdatei_Nummer = String.Empty
             If Me.ComboBox_Regel_Jahr_Importdatei.Items.Count > 0 Then ComboBox_Regel_Jahr_Importdatei.SelectedIndex = 0
 
             Me.ComboBox_Regel_Mandant_Importdatei.Enabled = True
@@ -810,9 +811,7 @@ Ende:
                 If Integer.TryParse(TextBox_regel_jahr_auswahl.Text, xYear) Then
                     If xYear > 1990 And xYear < 2100 Then
                         TextBox_regel_jahr_auswahl.Text = xYear.ToString()
-                        ' CDate parses with the current culture. "31.12.2017" is read as 31
-                        ' December under a day-first culture such as German.
-                        xDate = CDate("31.12." & TextBox_regel_jahr_auswahl.Text)
+                        xDate = New Date(xYear, 12, 31)
 
                         e.Cancel = False
                     Else
@@ -829,6 +828,7 @@ Ende:
             ' hands over Date.MinValue, which the result box shows as "-".
             If Me.RadioButton_regel_jahr_auswahl.Checked = True Then
                 Me.SetMandant_Auswahl_BilanzjahrStartDatum = xDate
+                Call Aktion_CheckImportRegel()
             End If
 
         Catch ex As Exception
@@ -1015,8 +1015,8 @@ Ende:
                 With DirectCast(sender, ComboBox)
                     If Not .SelectedItem Is Nothing Then
                         ' The chosen year becomes 31 December of that year. For example, "2016"
-                        ' becomes 31.12.2016, parsed by CDate in the current culture.
-                        SetMandant_Importdatei_BilanzjahrStartDatum = CDate("31.12." & .SelectedItem.ToString())
+                        ' becomes 31.12.2016.
+                        SetMandant_Importdatei_BilanzjahrStartDatum = New Date(CInt(.SelectedItem.ToString()), 12, 31)
                     End If
                 End With
             End If
