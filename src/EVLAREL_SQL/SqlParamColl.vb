@@ -109,7 +109,8 @@ Public Class SqlParamColl
                 If myValue.ToString.Length = 0 Then
                     SqlValue = "NULL"
                 Else
-                    SqlValue = myValue.ToString
+                    SqlValue = "'" & myValue.ToString.Replace("'", "''") & "'"
+
 
                     Select Case myBRITELOR_SqlDataType
                         'Zunächst für Text überprüfen
