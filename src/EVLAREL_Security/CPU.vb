@@ -5,8 +5,8 @@ Friend Class CPU
 
     Private Shared Function Identifier(ByVal wmiClass As String, ByVal wmiProperty As String) As String
         Dim tmp As String = ""
-        Dim tmpClass As New Management.ManagementClass(wmiClass)
-        Dim tmpCollection As Management.ManagementObjectCollection = tmpClass.GetInstances
+        Using tmpClass As New Management.ManagementClass(wmiClass)
+        Using tmpCollection As Management.ManagementObjectCollection = tmpClass.GetInstances
 
         For Each itm As Management.ManagementObject In tmpCollection
             If tmp = "" Then
@@ -19,6 +19,8 @@ Friend Class CPU
                 End Try
             End If
         Next
+        End Using
+        End Using
 
         Return tmp
     End Function
