@@ -255,11 +255,12 @@ Friend Class Encryption
             DES.Key = System.Text.Encoding.ASCII.GetBytes(Encryption.Const_EncryptionKey_DES)
             DES.IV = System.Text.Encoding.ASCII.GetBytes(Encryption.Const_EncryptionIV_DES)
 
-            Dim fs As New System.IO.FileStream(myPathAndFileName, IO.FileMode.Open)
-            Dim cs As New System.Security.Cryptography.CryptoStream(fs, DES.CreateDecryptor, System.Security.Cryptography.CryptoStreamMode.Read)
-            Dim sr As New System.IO.StreamReader(cs) 'Jetzt die Daten lesen
-            myText = sr.ReadToEnd()
-            sr.Close()
+            Using fs As New System.IO.FileStream(myPathAndFileName, IO.FileMode.Open)
+                Dim cs As New System.Security.Cryptography.CryptoStream(fs, DES.CreateDecryptor, System.Security.Cryptography.CryptoStreamMode.Read)
+                Dim sr As New System.IO.StreamReader(cs) 'Jetzt die Daten lesen
+                myText = sr.ReadToEnd()
+                sr.Close()
+            End Using
             MsgBox("Folgende Datei wurde entschlüsselt gelesen: " & myPathAndFileName, MsgBoxStyle.Information, "Decryption-Modul")
 
 
