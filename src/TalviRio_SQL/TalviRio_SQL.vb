@@ -72,7 +72,7 @@ Namespace TalviRio_SQL
                     If myValue.ToString.Length = 0 Then
                         myValueStr = "NULL"
                     Else
-                        myValueStr = myValue.ToString()
+                        myValueStr = "'" & myValue.ToString().Replace("'", "''") & "'"
                         Select Case myBRITELOR_SqlDataType
                             Case SqlDataTypes.postgreSQL_Text
                                 myValueStr = "'" & myValue.ToString().Replace("'", "''") & "'"
