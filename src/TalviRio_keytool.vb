@@ -984,7 +984,7 @@ Public Class TalviRio_keytool
                     .IV = System.Text.Encoding.ASCII.GetBytes(Const_EncryptionIV_DES)
                 End With
 
-                Dim fsDES As New IO.FileStream(myPathAndFileName, IO.FileMode.Open)
+                Using fsDES As New IO.FileStream(myPathAndFileName, IO.FileMode.Open)
 
                 Dim csDES As New System.Security.Cryptography.CryptoStream(fsDES, cspDES.CreateDecryptor, System.Security.Cryptography.CryptoStreamMode.Read)
 
@@ -993,6 +993,7 @@ Public Class TalviRio_keytool
                 myText = sr.ReadToEnd()
 
                 sr.Close()
+                End Using
 
                 MsgBox("Folgende Datei wurde entschlüsselt gelesen: " + myPathAndFileName, MsgBoxStyle.Information, "Decryption-Modul")
 
