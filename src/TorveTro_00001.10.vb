@@ -68,6 +68,7 @@ Partial Public Class TorveTro_00001
             If xDialogResult = Windows.Forms.DialogResult.OK Then
 
             End If
+            xFrmBerichtsauswahl.Dispose()
         Catch exp As Exception
             MsgBox(exp.Message, MsgBoxStyle.Exclamation, "Hinweis")
         End Try
@@ -98,6 +99,7 @@ Partial Public Class TorveTro_00001
                 myErntemassnahme_Name = xFrmErntemassnahme.myErntemassnahme_Name
             Else
                 ' On cancel, nothing is cleared and the current measure stays open.
+                xFrmErntemassnahme.Dispose()
                 Return
             End If
             xFrmErntemassnahme.Dispose()
@@ -163,6 +165,7 @@ Partial Public Class TorveTro_00001
                 myErntemassnahme_Date = xFrmErntemassnahme.myErntemassnahme_Date
                 myErntemassnahme_Name = xFrmErntemassnahme.myErntemassnahme_Name
             Else
+                xFrmErntemassnahme.Dispose()
                 Return
             End If
             xFrmErntemassnahme.Dispose()
