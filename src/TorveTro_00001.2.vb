@@ -306,7 +306,7 @@ Partial Public Class TorveTro_00001
             ' right is kept. A value of Nothing throws on Length.
             If value.Length > 0 Then
                 If value.StartsWith("secure-") Then
-                    xUserRight = value.TrimStart("s"c)
+                    xUserRight = value.Substring("secure-".Length)
                 End If
             End If
 
