@@ -342,9 +342,8 @@ Partial Public Class TorveTro_00001
                 .Add_DataValueObject("fkfahrzeug", New myData.DVO_Column(TableName, 14, GetType(String), GetType(String), False, False, 20, "dgvcol_combobox", "Fahrzeug", String.Empty, 150, True, False, System.Windows.Forms.DataGridViewColumnSortMode.Automatic, DataGridViewAutoSizeColumnMode.DisplayedCells, "maschine", "id", "bezeichnung", 10, False, "0"), True)
                 .Add_DataValueObject("fkprodukt", New myData.DVO_Column(TableName, 15, GetType(String), GetType(String), False, False, 21, "dgvcol_combobox", "Produkt", String.Empty, 150, True, False, System.Windows.Forms.DataGridViewColumnSortMode.Automatic, DataGridViewAutoSizeColumnMode.DisplayedCells, "produkt", "id", "bezeichnung", 10, False, "0"), True)
                 .Add_DataValueObject("anmerkung", New myData.DVO_Column(TableName, 16, GetType(String), GetType(String), False, False, 99, "dgvcol_textbox", "Anmerkung", String.Empty, 60, True, False, System.Windows.Forms.DataGridViewColumnSortMode.Automatic, DataGridViewAutoSizeColumnMode.Fill, "0"), True)
-                ' The key is the farm and id_bel only. The per-row id column shown in the grid is
-                ' not part of this key.
-                .PrimaryKeyColumnList = "fkfarm,id_bel"
+                ' The key is the farm, id_bel and the per-row id column shown in the grid.
+                .PrimaryKeyColumnList = "fkfarm,id_bel,id"
             End With
 
             '#########################################################################################################################
@@ -372,9 +371,8 @@ Partial Public Class TorveTro_00001
                 .Add_DataValueObject("kraftstoffverbrauch", New myData.DVO_Column(TableName, 17, GetType(String), GetType(Double), False, False, 17, "dgvcol_textbox", "Kraftstoffverbrauch", String.Empty, 60, True, False, System.Windows.Forms.DataGridViewColumnSortMode.Automatic, DataGridViewAutoSizeColumnMode.DisplayedCells, "0"), True)
                 .Add_DataValueObject("fkprodukt", New myData.DVO_Column(TableName, 03, GetType(String), GetType(String), False, False, 19, "dgvcol_combobox", "Produkt", String.Empty, 150, True, False, System.Windows.Forms.DataGridViewColumnSortMode.Automatic, DataGridViewAutoSizeColumnMode.DisplayedCells, "produkt", "id", "bezeichnung", 10, False, "0"), True)
                 .Add_DataValueObject("anmerkung", New myData.DVO_Column(TableName, 18, GetType(String), GetType(String), False, False, 99, "dgvcol_textbox", "Anmerkung", String.Empty, 60, True, False, System.Windows.Forms.DataGridViewColumnSortMode.Automatic, DataGridViewAutoSizeColumnMode.Fill, "0"), True)
-                ' As with lagereingang, the key is the farm and id_bel. The per-row id column is
-                ' not part of it.
-                .PrimaryKeyColumnList = "fkfarm,id_bel"
+                ' As with lagereingang, the key is the farm, id_bel and the per-row id column.
+                .PrimaryKeyColumnList = "fkfarm,id_bel,id"
             End With
 
             '#########################################################################################################################
