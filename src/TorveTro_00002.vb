@@ -132,13 +132,13 @@ Public Class TorveTro_00002
             Dim myFolderLannetor As New FolderBrowserDialog()
             With myFolderLannetor
                 .Description = " Arbeitsordner für Daten-Dateien (*.britelor)"
-                .RootFolder = Application.StartupPath & System.IO.Path.DirectorySeparatorChar & "Daten"
+                .RootFolder = Environment.SpecialFolder.Desktop
                 .ShowNewFolderButton = True
                 ' An empty stored path falls back to the default start folder.
                 If mySelectedWorkingPath_Data.Length > 0 Then
                     .SelectedPath = mySelectedWorkingPath_Data
                 Else
-                    .SelectedPath = 38 & "\" & myConstWorkingDirectoryName
+                    .SelectedPath = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) & "\" & myConstWorkingDirectoryName
                 End If
             End With
             Dim mySelectResult As New DialogResult
@@ -162,12 +162,12 @@ Public Class TorveTro_00002
             Dim myFolderLannetor As New FolderBrowserDialog()
             With myFolderLannetor
                 .Description = " Arbeitsordner für Listen-Dateien (*.britelor)"
-                .RootFolder = Application.StartupPath & System.IO.Path.DirectorySeparatorChar & "Listen"
+                .RootFolder = Environment.SpecialFolder.Desktop
                 .ShowNewFolderButton = True
                 If mySelectedWorkingPath_List.Length > 0 Then
                     .SelectedPath = mySelectedWorkingPath_List
                 Else
-                    .SelectedPath = 38 & "\" & myConstWorkingDirectoryName
+                    .SelectedPath = Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) & "\" & myConstWorkingDirectoryName
                 End If
             End With
             Dim mySelectResult As New DialogResult
