@@ -149,6 +149,7 @@ Partial Public Class TorveTro_00007
                 Me.GroupBox_Einschraenkung.Visible = True
                 Me.GroupBox_Verschluesselung.Visible = True
                 Me.GroupBox_Datenverbindungen.Visible = True
+                Me.RadioButton_Benutzerrecht_Beraterrechte.Visible = True
                 Me.RadioButton_Benutzerrecht_Admin.Visible = True
 
                 Me.TextBox_Paket_Mandantennummer.Text = xold_MandantenNummer
@@ -322,7 +323,6 @@ Partial Public Class TorveTro_00007
 
                 Me.xnew_MandantenNummer = myMandantenNummer
 
-                Dim LI As ListViewItem = Me.ListView_Mandanten.Items.Add(myMandantenNummer)
 
                 ' The balance year starts on the first of January of the current year, written as
                 ' the year followed by "0101".
@@ -334,6 +334,7 @@ Partial Public Class TorveTro_00007
 
                 ' The status row is written only when exactly one client row was inserted.
                 If myRowsAffected = 1 Then
+                    Dim LI As ListViewItem = Me.ListView_Mandanten.Items.Add(myMandantenNummer)
                     Me.myMdbConn.ExecuteNonQuery(SqlStatement_Bearbeitungstatus, False)
 
                     ' Selecting the new entry raises the selection handler attached in Load.
