@@ -44,6 +44,7 @@ Partial Public Class TorveTro_00007
             TextBox_Allgemein_BGA_Telefon.Clear()
             TextBox_Allgemein_BGA_Fax.Clear()
 
+            TextBox_Allgemein_Kontakt_Firma.Clear()
             TextBox_Allgemein_Kontakt_Vorname.Clear()
             TextBox_Allgemein_Kontakt_Nachname.Clear()
             TextBox_Allgemein_Kontakt_Strasse_Hausnr.Clear()
