@@ -51,8 +51,8 @@ Partial Class TorveTro_00017
 
             AddHandler Me.ToolStripButton_Mandantendaten_uebernehmen.Click, AddressOf Me.Eventhandler_ToolStripButton_Beraterdaten_Uebernehmen_MDB_Click
 
-            ' Loading runs after the handlers are attached. A failing load still leaves the save
-            ' button active, and saving then writes whatever the boxes contain.
+            ' Loading runs after the handlers are attached. A failing load disables the save
+            ' button, so the boxes cannot overwrite the stored record.
             Me.LoadBerater(DialogBeraterNummer)
 
         Catch ex As Exception
@@ -95,6 +95,8 @@ Partial Class TorveTro_00017
                 SQL_String = "SELECT * FROM list_berater WHERE id='" + Replace(myBeraterID, "'", "''") + "';"
                 Dim BeraterDS As DataTable = New DataTable()
                 Me.myMdbConn.FillDataTable(BeraterDS, SQL_String, False, False)
+                ' A failed query leaves the table without columns.
+                Me.ToolStripButton_Mandantendaten_uebernehmen.Enabled = (BeraterDS.Columns.Count > 0)
                 ' The boxes are cleared only after the query has run. If no row matches, every
                 ' field ends up empty rather than showing the designer text.
                 Me.TextBox_Name.Clear()
@@ -209,6 +211,7 @@ Partial Class TorveTro_00017
                 Next
             End If
         Catch ex As Exception
+            Me.ToolStripButton_Mandantendaten_uebernehmen.Enabled = False
             MsgBox(ex.Message, MsgBoxStyle.ApplicationModal + MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Hinweis")
         End Try
     End Sub
