@@ -98,8 +98,8 @@ Public Class TorveTro_00024
             DataGridView_nochoffen = xDummy
 
             Me.TextBox_BetroffeneSpalte.Text = Me.GetBetroffeneSpalte
-            ' Disabled after loading, so Übernehmen stays off until the user selects a row.
-            Me.ToolStripButton_AuswahlUebernehmen.Enabled = False
+            ' After loading, Übernehmen follows the selection the grid already holds.
+            Me.ToolStripButton_AuswahlUebernehmen.Enabled = Me.DataGridView_nochoffen.SelectedRows.Count > 0
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
         End Try
