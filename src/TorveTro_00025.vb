@@ -229,6 +229,14 @@ Public Class TorveTro_00025
         Try
             ' All rows are removed first, so afterwards the table holds exactly one row per list
             ' entry.
+            Dim xNotes As New Dictionary(Of String, Object)
+            If yDataTable.Columns.Contains("valuemember") And yDataTable.Columns.Contains("anmerkung") Then
+                For Each xRow As DataRow In yDataTable.Rows
+                    If Not xNotes.ContainsKey(xRow.Item("valuemember").ToString()) Then
+                        xNotes.Add(xRow.Item("valuemember").ToString(), xRow.Item("anmerkung"))
+                    End If
+                Next
+            End If
             yDataTable.Rows.Clear()
 
             For Each xKey As String In yAutoKeyMember.Keys
@@ -255,6 +263,7 @@ Public Class TorveTro_00025
                     ' Stored by colour name so that Color.FromName in LoadList_KeyMembers can
                     ' restore it.
                     If yDataTable.Columns.Contains("colorname") Then .SetValue(yAutoKeyMember.Item(xKey).GetMemberColor().Name, yDataTable.Columns("colorname").Ordinal)
+                    If yDataTable.Columns.Contains("anmerkung") AndAlso xNotes.ContainsKey(yAutoKeyMember.Item(xKey).GetValueMember()) Then .SetValue(xNotes(yAutoKeyMember.Item(xKey).GetValueMember()), yDataTable.Columns("anmerkung").Ordinal)
 
                 End With
 
