@@ -75,8 +75,6 @@ Partial Public Class TorveTro_00027
         Try
             If LoadFileToDgv(Me.DataGridView_Importdatei, True, True, Me.TextBox_ImportDateiname.Text, xImportRowZurodnungKey) = False Then
                 Me.Close()
-            Else
-                xDataImported = True
             End If
             LoadSynonyms(GetImportColumnSynonyms)
             LoadRequiredColumns(GetRequiredColumns)
@@ -230,6 +228,7 @@ Partial Public Class TorveTro_00027
             If xOpenFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
                 yPathAndFileName = xOpenFileDialog.FileName.Replace("\", "/")
             Else
+                xOpenFileDialog.Dispose()
                 Exit Function
             End If
             Dim xFileNameText As String = xOpenFileDialog.FileName.Replace("\", "/")
@@ -259,7 +258,7 @@ Partial Public Class TorveTro_00027
             Dim xCols As New SortedList(Of String, String)                                      'Wird in der ersten Zeile der csv mit den Spaltennamen gefüllt
             Dim xRowHasAlreadyBeeAded As Boolean = False                                        'wird bei der ersten Zeile ohne Spalteninhalt (leere Zeile) gesetzt.
             '■jetzt dürfen selbst Leerzeilen mit Leerzeichen (;;;;;;) in die csv-Datei gepackt werden. ■xRowHasAlreadyBeeAded ist somit seit 2007 ohne Wirkung
-            Dim sr As IO.StreamReader = IO.File.OpenText(xFileNameText)
+            Using sr As IO.StreamReader = IO.File.OpenText(xFileNameText)
             While sr.Peek() >= 0
                 Dim xCurrentLine As String = sr.ReadLine
                 If xLoadHeadders = True Then
@@ -287,13 +286,13 @@ Partial Public Class TorveTro_00027
                 Dim xValues(xCols.Count - 1) As Object
                 Dim i As Integer = 0
                 For Each xValue As String In xCurrentLine.Split(CChar(xDelimiter))
-                    xValues.SetValue(xValue, i)
+                    If i < xValues.Length Then xValues.SetValue(xValue, i)
                     i += 1
                 Next
                 Dim xRow As Integer = yDgv.Rows.Add(xValues)
                 xRowHasAlreadyBeeAded = True
             End While
-            sr.Close()
+            End Using
             LoadFileToDgv = True
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
@@ -305,6 +304,7 @@ Partial Public Class TorveTro_00027
             If GetDS_Data.Tables.Contains(xTableKey) = True Then
                 Dim xDT As DataTable = GetDS_Data.Tables(xTableKey)
                 LoadDgvToDataSet(DataGridView_Importdatei, xDT, GetColKeys_ImportZuordnung, GetUniqueColumns)
+                xDataImported = True
                 Me.DialogResult = Windows.Forms.DialogResult.OK
                 Me.Close()
             End If
@@ -522,8 +522,10 @@ Partial Public Class TorveTro_00027
                             Exit For
                         Next
                     Case Is = Windows.Forms.DialogResult.Cancel
+                        xTorveTro24.Dispose()
                         Exit Sub
                     Case Else
+                        xTorveTro24.Dispose()
                         Exit Sub
                 End Select
                 xTorveTro24.Dispose()

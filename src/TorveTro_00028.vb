@@ -86,13 +86,8 @@ Public Class TorveTro_00028
 
 	Private Sub TorveTro_00006_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
 		Try
-			' xDataImported only records that a file was read into the grid. It does not mean that
-			' rows reached the table.
 			If LoadFileToDgv(DataGridView_Importdatei, True, True, TextBox_ImportDateiname.Text, xImportRowZurodnungKey) = False Then
 				Me.Close()
-			Else
-				'Import Datei wurde eingelesen, weitere Verarbeitung kann erfolgen
-				xDataImported = True
 			End If
 
 			LoadSynonyms(GetImportColumnSynonyms)
@@ -246,6 +241,7 @@ Public Class TorveTro_00028
 				yPathAndFileName = myOpenfiledialog.FileName.Replace("\", "/")
 			Else
 				' On cancel the function returns False, and Load then closes the dialog.
+				myOpenfiledialog.Dispose()
 				Exit Try
 			End If
 			Dim LocalPathAndFileName As String = myOpenfiledialog.FileName.Replace("\", "/")
@@ -278,7 +274,7 @@ Public Class TorveTro_00028
 			Dim FirstLine As Boolean = True
 			Dim NewColumnOrder As New SortedList(Of String, String)
 			Dim LoadDataToGrid As Boolean = False
-			Dim pStreamReader As System.IO.StreamReader = System.IO.File.OpenText(LocalPathAndFileName)
+			Using pStreamReader As System.IO.StreamReader = System.IO.File.OpenText(LocalPathAndFileName)
 			Dim line As String
 			' An empty file yields no columns and no rows but still returns True.
 			While (pStreamReader.Peek() >= 0)
@@ -310,14 +306,14 @@ Public Class TorveTro_00028
 					HeaderDone = False
 				End If
 
-				' The row array is sized by the header field count. A line with more fields throws
-				' in SetValue and the load returns False. Missing trailing fields stay Nothing.
+				' The row array is sized by the header field count. Fields beyond it are left out.
+				' Missing trailing fields stay Nothing.
 				Dim row(0 To (NewColumnOrder.Count - 1)) As Object
 
 				Dim i As Integer = 0
 				Dim myFields() As String = line.Split(CChar(SpaltenTrennzeichen))
 				For Each myValue In myFields
-					row.SetValue(myValue, i)
+					If i < row.Length Then row.SetValue(myValue, i)
 					i = i + 1
 				Next
 				Dim LocalZeilennummer As Integer = yDgv.Rows.Add(row)
@@ -325,7 +321,7 @@ Public Class TorveTro_00028
 
 			End While
 
-			pStreamReader.Close()
+			End Using
 			LocalErgebnis = True
 
 		Catch ex As Exception
@@ -343,6 +339,7 @@ Public Class TorveTro_00028
 			If Me.GetDS_Data.Tables.Contains(LocalKey) = True Then
 				Dim myDataTable As DataTable = Me.GetDS_Data.Tables(LocalKey)
 				LoadDgvToDataSet(DataGridView_Importdatei, myDataTable, GetColKeys_ImportZuordnung, GetUniqueColumns)
+				xDataImported = True
 				Me.DialogResult = DialogResult.OK
 				Me.Close()
 			End If
@@ -625,8 +622,10 @@ Public Class TorveTro_00028
 							Exit For
 						Next
 					Case Windows.Forms.DialogResult.Cancel
+						myForm.Dispose()
 						Exit Try
 					Case Else
+						myForm.Dispose()
 						Exit Try
 				End Select
 				myForm.Dispose()
