@@ -125,15 +125,15 @@ Friend Class myConn
                     MsgBox("Für das Speichern ist die Angabe eines Dateinamens notwendig. Dieser wurde bisher noch nicht angegeben.", MsgBoxStyle.Information, "Hinweis")
                 Else
 
+                    ' WriteXml with only a file name writes the data without a schema. The
+                    ' load side relies on the typed DataSet's own schema. The data goes to a
+                    ' temporary file first, so a failed write keeps the existing file.
+                    myDS_Data.WriteXml(myPathAndFileName & ".tmp")
                     'Prüfen, ob Datei bereits vorhanden ist.
                     If My.Computer.FileSystem.FileExists(myPathAndFileName) Then
-                        ' Any existing file is removed before writing, so the new file never
-                        ' contains leftovers from the old one.
                         My.Computer.FileSystem.DeleteFile(myPathAndFileName)
                     End If
-                    ' WriteXml with only a file name writes the data without a schema. The
-                    ' load side relies on the typed DataSet's own schema.
-                    myDS_Data.WriteXml(myPathAndFileName)
+                    IO.File.Move(myPathAndFileName & ".tmp", myPathAndFileName)
                     ' A non-empty return means the file was written. On an empty name or any
                     ' failure, String.Empty is returned.
                     myRückgabeString = myPathAndFileName
@@ -157,7 +157,7 @@ Friend Class myConn
                 ' given path becomes the starting folder.
                 If myPath.Length <= 0 Or myFileName.Length <= 0 Then
                     'Speicherdialog anzeigen, wenn der generierte Pfad oder der Dateiname leer sind
-                    Dim myFileDialog As New SaveFileDialog
+                    Using myFileDialog As New SaveFileDialog
                     With myFileDialog
                         .Title = "Daten in Datei speichern"
                         .AddExtension = True
@@ -178,23 +178,28 @@ Friend Class myConn
                         myPathAndFileName = myFileDialog.FileName
                         ' Makes sure the file always carries the .britelor extension, even if
                         ' the dialog returned a name without it.
-                        If myPathAndFileName.EndsWith(".britelor") = False Then
+                        If myPathAndFileName.EndsWith(".britelor", StringComparison.OrdinalIgnoreCase) = False Then
                             myPathAndFileName += ".britelor"
+                            If My.Computer.FileSystem.FileExists(myPathAndFileName) AndAlso _
+                                MsgBox("Die Datei " & myPathAndFileName & " ist bereits vorhanden. Soll sie ersetzt werden?", _
+                                    MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Hinweis") <> MsgBoxResult.Yes Then Exit Try
                         End If
                     Else
                         ' On Cancel, nothing is written and String.Empty is returned.
                         Exit Try
                     End If
-                    myFileDialog.Dispose()
+                    End Using
 
                 End If
+                ' The data goes to a temporary file first, so a failed write keeps the existing file.
+                myDS_Data.WriteXml(myPathAndFileName & ".tmp")
                 'Prüfen, ob Datei bereits vorhanden ist.
                 If My.Computer.FileSystem.FileExists(myPathAndFileName) Then
                     ' OverwritePrompt has already asked the user before an existing file gets
                     ' here, where it is deleted.
                     My.Computer.FileSystem.DeleteFile(myPathAndFileName)
                 End If
-                myDS_Data.WriteXml(myPathAndFileName)
+                IO.File.Move(myPathAndFileName & ".tmp", myPathAndFileName)
                 myRückgabeString = myPathAndFileName
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
@@ -472,15 +477,16 @@ Friend Class myConn
                                 If myDataRow.Table.Columns.Contains(myColumnName) Then
                                     'Daten aus DataRow abrufen
                                     If myDataRow.IsNull(myColumnName) = False Then
-                                        myValue = myDataRow.Item(myColumnName).ToString
+                                        myValue = Convert.ToString(myDataRow.Item(myColumnName), System.Globalization.CultureInfo.InvariantCulture)
+                                        If TypeOf myDataRow.Item(myColumnName) Is Date Then myValue = "#" & CDate(myDataRow.Item(myColumnName)).ToString("yyyy-MM-dd HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "#"
                                     End If
                                 End If
                             End If
                             'Daten-Value ggf. anpassen
                             Select Case myDvo.DataType_Source.FullName
                                 ' Only String source types are quoted, with single quotes
-                                ' doubled. Every other type goes into the SQL unquoted, as the
-                                ' text its ToString gives.
+                                ' doubled. Every other type goes in unquoted: numbers in
+                                ' invariant form, dates as #yyyy-MM-dd HH:mm:ss#.
                                 Case GetType(String).FullName
                                     If myValue <> "NULL" Then
                                         myValue = "'" & Replace(myValue, "'", "''") & "'"
@@ -888,9 +894,9 @@ Friend Class myConn
         Friend Sub FillDataTable(ByRef myDataTable As DataTable, ByVal SqlString As String, ByVal ImportDataTableSchema As Boolean, ByVal mySqlParameterCollection As SqlParamColl, Optional ByVal ShowErrorMessage As Boolean = False)
             Try
                 ' SqlParameterConverter reassigns SqlString. Query errors are then handled
-                ' inside the inner call, which uses its default of no message.
+                ' inside the inner call, which gets the caller's ShowErrorMessage.
                 Me.SqlParameterConverter(SqlString, mySqlParameterCollection)
-                Me.FillDataTable(myDataTable, SqlString, ImportDataTableSchema)
+                Me.FillDataTable(myDataTable, SqlString, ImportDataTableSchema, ShowErrorMessage)
             Catch ex As Exception
                 If ShowErrorMessage = True Then
                     MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
@@ -901,7 +907,7 @@ Friend Class myConn
             Try
                 ' SyntaxKey must exist in SqlSyntaxCollection. A lookup failure is caught here
                 ' like a query error.
-                Me.FillDataTable(myDataTable, Me.SqlSyntaxCollection(SyntaxKey).SyntaxCode, ImportDataTableSchema)
+                Me.FillDataTable(myDataTable, Me.SqlSyntaxCollection(SyntaxKey).SyntaxCode, ImportDataTableSchema, ShowErrorMessage)
             Catch ex As Exception
                 If ShowErrorMessage = True Then
                     MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
@@ -915,7 +921,7 @@ Friend Class myConn
                 ' later calls.
                 Dim mySqlStringDeepCopy As String = Me.SqlSyntaxCollection(SyntaxKey).SyntaxCode
                 Me.SqlParameterConverter(mySqlStringDeepCopy, mySqlParameterCollection)
-                Me.FillDataTable(myDataTable, mySqlStringDeepCopy, ImportDataTableSchema)
+                Me.FillDataTable(myDataTable, mySqlStringDeepCopy, ImportDataTableSchema, ShowErrorMessage)
             Catch ex As Exception
                 If ShowErrorMessage = True Then
                     MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
