@@ -40,6 +40,7 @@ Friend Class Parser
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
+            result = False
         End Try
         Return result
     End Function                                                                                            ' DD.MM.YYYY hh:mm:ss
@@ -161,6 +162,7 @@ Friend Class Parser
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
+            result = False
         End Try
         Return result
     End Function                                                                                            ' YYYY.MM.DD
@@ -303,6 +305,7 @@ Friend Class Parser
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
+            result = False
         End Try
         Return result
     End Function
