@@ -129,6 +129,23 @@ Public Class GridTests
         MainWindowTests.SaveAs(xForm, xFile)
         xForm.Close()
         Assert.Equal("-1", XDocument.Load(xFile).Root.Elements("WiegenFunkAutoKeyDefinition").Single(Function(d) d.Element("valuemember").Value = "produkt").Element("aktiv").Value)
+        ' A member's note is kept when the key definition is saved again.
+        Dim xSavedKeys As XDocument = XDocument.Load(xFile)
+        xSavedKeys.Root.Elements("WiegenFunkAutoKeyDefinition").Single(Function(d) d.Element("valuemember").Value = "produkt").SetElementValue("anmerkung", "Notiz")
+        xSavedKeys.Save(xFile)
+        Dim xOpened As TorveTro_00001 = MainWindowTests.Open(xFile)
+        Using xWatcher As New DialogWatcher(Function(f)
+                                                Dim xCodierung As TorveTro_00025 = TryCast(f, TorveTro_00025)
+                                                If xCodierung Is Nothing Then Return False
+                                                xCodierung.ToolStripButton_SchluesselSpeichern.PerformClick()
+                                                xCodierung.ToolStripButton_Exit.PerformClick()
+                                                Return True
+                                            End Function)
+            xOpened.ToolStripMenuItem_Codierung_Definition.PerformClick()
+        End Using
+        MainWindowTests.SaveAs(xOpened, xFile)
+        xOpened.Close()
+        Assert.Equal("Notiz", XDocument.Load(xFile).Root.Elements("WiegenFunkAutoKeyDefinition").Single(Function(d) d.Element("valuemember").Value = "produkt").Element("anmerkung").Value)
     End Sub
 
 End Class

@@ -103,20 +103,21 @@ Public Class ImportTests
 
     <Fact>
     Public Sub ContactsLandInTheirTab()
-        Csv("kontakt.csv", "Name;Vorname;Nachname;FunkNr;Ort", "Hof Meier;Hans;Meier;7;Au")
+        ' A line with a trailing separator has one field more than the header.
+        Csv("kontakt.csv", "Name;Vorname;Nachname;FunkNr;Ort", "Hof Meier;Hans;Meier;7;Au", "Hof Huber;Eva;Huber;8;Ried;")
         xForm.ToolStripButton_Kontakt_Import.PerformClick()
         Assert.Same(xForm.TabPage_Lieferant_Mitarbeiter, xForm.TabControl_Kontakt.SelectedTab)
-        Assert.Equal({"Hof Meier"}, Column(xForm.DataGridView_Kontakt, "bezeichnung"))
-        Assert.Equal({"Au"}, Column(xForm.DataGridView_Kontakt, "ort"))
+        Assert.Equal({"Hof Meier", "Hof Huber"}, Column(xForm.DataGridView_Kontakt, "bezeichnung"))
+        Assert.Equal({"Au", "Ried"}, Column(xForm.DataGridView_Kontakt, "ort"))
     End Sub
 
     <Fact>
     Public Sub MachinesLandInTheirTab()
-        Csv("maschine.csv", "Name;leistung_kw;notiz", "Häcksler;500;neu")
+        Csv("maschine.csv", "Name;leistung_kw;notiz", "Häcksler;500;neu", "Traktor;90;alt;")
         xForm.ToolStripMenuItem_ImportMaschinen.PerformClick()
         Assert.Same(xForm.TabPage_Maschinen, xForm.TabControl_Kontakt.SelectedTab)
-        Assert.Equal({"Häcksler"}, Column(xForm.DataGridView_Maschinen, "bezeichnung"))
-        Assert.Equal({"neu"}, Column(xForm.DataGridView_Maschinen, "anmerkung"))
+        Assert.Equal({"Häcksler", "Traktor"}, Column(xForm.DataGridView_Maschinen, "bezeichnung"))
+        Assert.Equal({"neu", "alt"}, Column(xForm.DataGridView_Maschinen, "anmerkung"))
     End Sub
 
     <Fact>

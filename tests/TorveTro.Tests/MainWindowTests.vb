@@ -62,7 +62,8 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub SaveThenOpenGivesBackEveryTab()
-        Dim xFile As String = TempFile(".britelor")
+        ' The extension in capitals is kept, not doubled.
+        Dim xFile As String = TempFile(".BRITELOR")
         Dim xForm As TorveTro_00001 = StartWithNewMeasure()
         xForm.TextBox_Allgemein_Kontakt_Firma.Text = "Hof Beispiel"
         xForm.TextBox_Ergaenzungsdaten_DieselKraftstoff.Text = "1,25"
@@ -192,6 +193,10 @@ Public Class MainWindowTests
         Dim xLines() As String = File.ReadAllLines(xFile, Text.Encoding.Default)
         Assert.Equal(2, xLines.Length)
         Assert.Contains(";Gras;", xLines(1))
+        Using xWatcher As New DialogWatcher()
+            myData.functions.Action_DGV_ExportToFile(xForm.DataGridView_Produkt, Path.Combine(xFile, "x.csv"), ";"c, True)
+            Assert.DoesNotContain("Export abgeschlossen!", xWatcher.Messages.Single())
+        End Using
         Dim xSaved As String = TempFile(".britelor")
         SaveAs(xForm, xSaved)
         xForm.Close()
