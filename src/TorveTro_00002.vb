@@ -129,8 +129,8 @@ Public Class TorveTro_00002
 
     Private Sub Eventhandler_Button_Arbeitsverzeichnis_Daten_aendern_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
-            Dim myFolderLannetor As New FolderBrowserDialog()
-            With myFolderLannetor
+            Dim myFolderBrowserDialog As New FolderBrowserDialog()
+            With myFolderBrowserDialog
                 .Description = " Arbeitsordner für Daten-Dateien (*.britelor)"
                 .RootFolder = Environment.SpecialFolder.Desktop
                 .ShowNewFolderButton = True
@@ -142,14 +142,14 @@ Public Class TorveTro_00002
                 End If
             End With
             Dim mySelectResult As New DialogResult
-            mySelectResult = myFolderLannetor.ShowDialog()
+            mySelectResult = myFolderBrowserDialog.ShowDialog()
             ' On Cancel the stored path and text box are left as they were.
             If mySelectResult = Windows.Forms.DialogResult.OK Then
-                mySelectedWorkingPath_Data = myFolderLannetor.SelectedPath
+                mySelectedWorkingPath_Data = myFolderBrowserDialog.SelectedPath
             Else
 
             End If
-            myFolderLannetor.Dispose()
+            myFolderBrowserDialog.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "Hinweis")
         Finally
@@ -159,8 +159,8 @@ Public Class TorveTro_00002
 
     Private Sub Eventhandler_Button_Arbeitsverzeichnis_Listen_aendern_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
-            Dim myFolderLannetor As New FolderBrowserDialog()
-            With myFolderLannetor
+            Dim myFolderBrowserDialog As New FolderBrowserDialog()
+            With myFolderBrowserDialog
                 .Description = " Arbeitsordner für Listen-Dateien (*.britelor)"
                 .RootFolder = Environment.SpecialFolder.Desktop
                 .ShowNewFolderButton = True
@@ -171,13 +171,13 @@ Public Class TorveTro_00002
                 End If
             End With
             Dim mySelectResult As New DialogResult
-            mySelectResult = myFolderLannetor.ShowDialog()
+            mySelectResult = myFolderBrowserDialog.ShowDialog()
             If mySelectResult = Windows.Forms.DialogResult.OK Then
-                mySelectedWorkingPath_List = myFolderLannetor.SelectedPath
+                mySelectedWorkingPath_List = myFolderBrowserDialog.SelectedPath
             Else
 
             End If
-            myFolderLannetor.Dispose()
+            myFolderBrowserDialog.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "Hinweis")
         Finally
@@ -284,11 +284,11 @@ Public Class TorveTro_00002
 
             ' This check runs after the columns are added. When it fails, the grid keeps its three
             ' empty columns.
-            Dim isFalse As Boolean = True
-            If myDT.Columns.Contains("id") = False Then isFalse = False
-            If myDT.Columns.Contains("bezeichnung") = False Then isFalse = False
-            If myDT.Columns.Contains("vorauswahl") = False Then isFalse = False
-            If isFalse = False Then
+            Dim xColumnsComplete As Boolean = True
+            If myDT.Columns.Contains("id") = False Then xColumnsComplete = False
+            If myDT.Columns.Contains("bezeichnung") = False Then xColumnsComplete = False
+            If myDT.Columns.Contains("vorauswahl") = False Then xColumnsComplete = False
+            If xColumnsComplete = False Then
                 MsgBox("Es trat ein Fehler beim Laden der Substratliste zur Veränderung der Vorauswahl auf..", MsgBoxStyle.Information Or MsgBoxStyle.OkOnly, "Hinweis")
                 Exit Sub
             End If
