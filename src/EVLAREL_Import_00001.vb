@@ -45,7 +45,7 @@ Public Class EVLAREL_Import_00001
     ''' <summary>
     ''' Removes the handlers that were added in Load.
     ''' </summary>
-    Private Sub TorveTro_00006_Disposed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub EVLAREL_Import_00001_Disposed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Try
             '
             RemoveHandler ToolStripButton_Exit.Click, AddressOf Eventhandler_ToolStripButton_Exit_Click
@@ -56,7 +56,7 @@ Public Class EVLAREL_Import_00001
         End Try
     End Sub
 
-    Private Sub TorveTro_00006_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub EVLAREL_Import_00001_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         '
         ' Datei einlesen
         '

@@ -42,7 +42,7 @@ Public Class EVLAREL_Import_00002
     ''' <summary>
     ''' Removes exactly the handlers added in Load; both lists must stay in step.
     ''' </summary>
-    Private Sub TorveTro_00006_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub EVLAREL_Import_00002_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Try
             RemoveHandler ToolStripButton_Exit.Click, AddressOf Eventhandler_ToolStripButton_Exit_Click
             RemoveHandler ToolStripButton_AuswahlUebernehmen.Click, AddressOf Eventhandler_ToolStripButton_Uebernehmen_Click
@@ -55,7 +55,7 @@ Public Class EVLAREL_Import_00002
         End Try
     End Sub
 
-    Private Sub TorveTro_00006_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub EVLAREL_Import_00002_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             AddHandler ToolStripButton_Exit.Click, AddressOf Eventhandler_ToolStripButton_Exit_Click
             AddHandler ToolStripButton_AuswahlUebernehmen.Click, AddressOf Eventhandler_ToolStripButton_Uebernehmen_Click

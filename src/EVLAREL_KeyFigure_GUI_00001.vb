@@ -64,7 +64,7 @@ Public Class EVLAREL_KeyFigure_GUI_00001
         End Try
     End Sub
 
-    Private Sub TalviRio_BJA_00007_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub EVLAREL_KeyFigure_GUI_00001_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Try
             ' Detaches the Exit handler that Load attached.
             RemoveHandler ToolStripButton_Exit.Click, AddressOf Eventhandler_ToolStripButton_Exit_Click
@@ -73,7 +73,7 @@ Public Class EVLAREL_KeyFigure_GUI_00001
 
         End Try
     End Sub
-    Private Sub TalviRio_BJA_00023_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub EVLAREL_KeyFigure_GUI_00001_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             xSL_FarmKeys.Clear()
             xSL_KeyfigureFilterObjects.Clear()

@@ -12,9 +12,9 @@ Public Class EVLAREL_Module_GUI_00001
     ''' Undoes the AddHandler from Load. RemoveHandler on a delegate that is not attached does
     ''' nothing, so this is harmless if Load never ran.
     ''' </summary>
-    Private Sub TalviRio_BJA_00007_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub EVLAREL_Module_GUI_00001_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
 
-        Const F_NAME As String = "TalviRio_BJA_00007_Disposed"
+        Const F_NAME As String = "EVLAREL_Module_GUI_00001_Disposed"
 
         Try
             RemoveHandler ToolStripButton_Exit.Click, AddressOf Eventhandler_ToolStripButton_Exit_Click
@@ -22,9 +22,9 @@ Public Class EVLAREL_Module_GUI_00001
             MsgBox(ex.Message(), MsgBoxStyle.Exclamation, "Hinweis")
         End Try
     End Sub
-    Private Sub TalviRio_BJA_00023_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub EVLAREL_Module_GUI_00001_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
-        Const F_NAME As String = "TalviRio_BJA_00023_Load"
+        Const F_NAME As String = "EVLAREL_Module_GUI_00001_Load"
 
         Try
 
@@ -419,8 +419,8 @@ Public Class EVLAREL_Module_GUI_00001
 
             If yDefaultXmlFilePathAndName.Length = 0 Then
 
-                Using widato As OpenFileDialog = New OpenFileDialog
-                With widato
+                Using xOpenFileDialog As OpenFileDialog = New OpenFileDialog
+                With xOpenFileDialog
                     .Multiselect = False
                     .CheckFileExists = True
                     .CheckPathExists = True
@@ -431,10 +431,10 @@ Public Class EVLAREL_Module_GUI_00001
                     .ShowReadOnly = True
                 End With
 
-                If System.Windows.Forms.DialogResult.OK = widato.ShowDialog() Then
+                If System.Windows.Forms.DialogResult.OK = xOpenFileDialog.ShowDialog() Then
                     ' Under VB's implicit conversion, any non-zero length counts as True.
-                    If widato.FileName.Length Then
-                        yDefaultXmlFilePathAndName = widato.FileName
+                    If xOpenFileDialog.FileName.Length Then
+                        yDefaultXmlFilePathAndName = xOpenFileDialog.FileName
                     Else
                         ' Jumps past the rest of the Try, so the function returns its default of
                         ' False with the lists and path box empty.

@@ -181,7 +181,7 @@ Public Class TorveTro_00011
     ''' Detaches every handler attached in Load, so the form's methods are no longer referenced by
     ''' the controls' events.
     ''' </summary>
-    Private Sub TalviRio_BJA_00011_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub TorveTro_00011_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Try
             ' CHECK: Eventhandler löschen
             RemoveHandler Me.ToolStripButton_Exit.Click, AddressOf Eventhandler_ToolStripButton_Exit_Click
@@ -210,7 +210,7 @@ Public Class TorveTro_00011
     End Sub
 
 
-    Private Sub TalviRio_BJA_00011_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub TorveTro_00011_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
 
             ' The integer is converted to the text "100". Row 1 defaults to the whole amount in

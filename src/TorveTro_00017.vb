@@ -28,7 +28,7 @@ Partial Class TorveTro_00017
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub TorveTro_00007_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub TorveTro_00017_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Try
 
             ' Detaches the click handlers attached in Load. Keep both lists in step when adding
@@ -42,7 +42,7 @@ Partial Class TorveTro_00017
         End Try
     End Sub
 
-    Private Sub TorveTro_00007_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub TorveTro_00017_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
 
             ' Handlers are attached here rather than with Handles, so each AddHandler must have a

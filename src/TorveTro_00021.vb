@@ -135,7 +135,7 @@ Friend Class TorveTro_00021
     ''' <summary>
     ''' Removes the handler attached in Load when the form is disposed.
     ''' </summary>
-    Private Sub TorveTro_00020_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub TorveTro_00021_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Try
 
             RemoveHandler ToolStripButton_Exit.Click, AddressOf Eventhandler_ToolStripButton_Exit_Click
@@ -151,7 +151,7 @@ Friend Class TorveTro_00021
     ''' Builds both report tables from the data sets passed to the constructor, then refreshes the
     ''' viewer. Every failure ends in the Catch message box.
     ''' </summary>
-    Private Sub TorveTro_00020_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub TorveTro_00021_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             AddHandler ToolStripButton_Exit.Click, AddressOf Eventhandler_ToolStripButton_Exit_Click
 

@@ -102,9 +102,9 @@ Public Class TorveTro_00022
     End Sub
 #Region "Handles MyBase"
     ''' <summary>
-    ''' TorveTro_00020_Disposed: Abmelden der Eventhandler.
+    ''' TorveTro_00022_Disposed: Abmelden der Eventhandler.
     ''' </summary>
-    Private Sub TorveTro_00020_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+    Private Sub TorveTro_00022_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
         Try
             RemoveHandler Me.ToolStripButton_Exit.Click, AddressOf Eventhandler_ToolStripButton_Exit_Click
         Catch ex As Exception
@@ -112,9 +112,9 @@ Public Class TorveTro_00022
         End Try
     End Sub
     ''' <summary>
-    ''' TorveTro_00020_Load: Laden der Form.
+    ''' TorveTro_00022_Load: Laden der Form.
     ''' </summary>
-    Private Sub TorveTro_00020_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub TorveTro_00022_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Builds the product and contact lists and one payment-term row. It then builds one
         ' settlement row per contact and product and refreshes the viewer. Any exception shows a
         ' message, and rows already added stay in the tables.
@@ -301,61 +301,61 @@ Public Class TorveTro_00022
             ' The array is sized to the table's columns, and values are placed by column name
             ' through Ordinal, so column order in the schema does not matter. Entries that are
             ' never set stay Nothing, and Rows.Add takes Nothing as that column's default value.
-            Dim xObjekt(xDT_report33_2.Columns.Count - 1) As Object
+            Dim xRowValues_Report33_2(xDT_report33_2.Columns.Count - 1) As Object
 
             With xDT_report33_2
 
-                Dim myColIndex As String = String.Empty
-                Dim myRowIndex As Object = Nothing
+                Dim myColumnName As String = String.Empty
+                Dim myCellValue As Object = Nothing
 
                 ' A term is written only if its date is later than Date.MinValue and its share is
                 ' positive. Other terms leave both columns empty in the report.
                 If myTmpMaxDate > Date.MinValue And myTmpMaxValue > 0 Then
-                    myColIndex = "zahlungsziel1"
-                    myRowIndex = myTmpMaxDate
+                    myColumnName = "zahlungsziel1"
+                    myCellValue = myTmpMaxDate
                     ' If the schema lacks this column, the value is dropped without a message.
-                    If xDT_report33_2.Columns.Contains(myColIndex) Then xObjekt.SetValue(myRowIndex, xDT_report33_2.Columns(myColIndex).Ordinal)
+                    If xDT_report33_2.Columns.Contains(myColumnName) Then xRowValues_Report33_2.SetValue(myCellValue, xDT_report33_2.Columns(myColumnName).Ordinal)
 
-                    myColIndex = "anteil1"
-                    myRowIndex = myTmpMaxValue
-                    If xDT_report33_2.Columns.Contains(myColIndex) Then xObjekt.SetValue(myRowIndex, xDT_report33_2.Columns(myColIndex).Ordinal)
+                    myColumnName = "anteil1"
+                    myCellValue = myTmpMaxValue
+                    If xDT_report33_2.Columns.Contains(myColumnName) Then xRowValues_Report33_2.SetValue(myCellValue, xDT_report33_2.Columns(myColumnName).Ordinal)
                 End If
 
                 If myTmpMaxDate2 > Date.MinValue And myTmpMaxValue2 > 0 Then
-                    myColIndex = "zahlungsziel2"
-                    myRowIndex = myTmpMaxDate2
-                    If xDT_report33_2.Columns.Contains(myColIndex) Then xObjekt.SetValue(myRowIndex, xDT_report33_2.Columns(myColIndex).Ordinal)
+                    myColumnName = "zahlungsziel2"
+                    myCellValue = myTmpMaxDate2
+                    If xDT_report33_2.Columns.Contains(myColumnName) Then xRowValues_Report33_2.SetValue(myCellValue, xDT_report33_2.Columns(myColumnName).Ordinal)
 
-                    myColIndex = "anteil2"
-                    myRowIndex = myTmpMaxValue2
-                    If xDT_report33_2.Columns.Contains(myColIndex) Then xObjekt.SetValue(myRowIndex, xDT_report33_2.Columns(myColIndex).Ordinal)
+                    myColumnName = "anteil2"
+                    myCellValue = myTmpMaxValue2
+                    If xDT_report33_2.Columns.Contains(myColumnName) Then xRowValues_Report33_2.SetValue(myCellValue, xDT_report33_2.Columns(myColumnName).Ordinal)
                 End If
 
                 If myTmpMaxDate3 > Date.MinValue And myTmpMaxValue3 > 0 Then
-                    myColIndex = "zahlungsziel3"
-                    myRowIndex = myTmpMaxDate3
-                    If xDT_report33_2.Columns.Contains(myColIndex) Then xObjekt.SetValue(myRowIndex, xDT_report33_2.Columns(myColIndex).Ordinal)
+                    myColumnName = "zahlungsziel3"
+                    myCellValue = myTmpMaxDate3
+                    If xDT_report33_2.Columns.Contains(myColumnName) Then xRowValues_Report33_2.SetValue(myCellValue, xDT_report33_2.Columns(myColumnName).Ordinal)
 
-                    myColIndex = "anteil3"
-                    myRowIndex = myTmpMaxValue3
-                    If xDT_report33_2.Columns.Contains(myColIndex) Then xObjekt.SetValue(myRowIndex, xDT_report33_2.Columns(myColIndex).Ordinal)
+                    myColumnName = "anteil3"
+                    myCellValue = myTmpMaxValue3
+                    If xDT_report33_2.Columns.Contains(myColumnName) Then xRowValues_Report33_2.SetValue(myCellValue, xDT_report33_2.Columns(myColumnName).Ordinal)
                 End If
 
                 If myTmpMaxDate4 > Date.MinValue And myTmpMaxValue4 > 0 Then
-                    myColIndex = "zahlungsziel4"
-                    myRowIndex = myTmpMaxDate4
-                    If xDT_report33_2.Columns.Contains(myColIndex) Then xObjekt.SetValue(myRowIndex, xDT_report33_2.Columns(myColIndex).Ordinal)
+                    myColumnName = "zahlungsziel4"
+                    myCellValue = myTmpMaxDate4
+                    If xDT_report33_2.Columns.Contains(myColumnName) Then xRowValues_Report33_2.SetValue(myCellValue, xDT_report33_2.Columns(myColumnName).Ordinal)
 
-                    myColIndex = "anteil4"
-                    myRowIndex = myTmpMaxValue4
-                    If xDT_report33_2.Columns.Contains(myColIndex) Then xObjekt.SetValue(myRowIndex, xDT_report33_2.Columns(myColIndex).Ordinal)
+                    myColumnName = "anteil4"
+                    myCellValue = myTmpMaxValue4
+                    If xDT_report33_2.Columns.Contains(myColumnName) Then xRowValues_Report33_2.SetValue(myCellValue, xDT_report33_2.Columns(myColumnName).Ordinal)
                 End If
 
             End With
 
 
             ' This table always gets exactly one row, even when no term qualifies.
-            xDt_report33_2.Rows.Add(xObjekt)
+            xDt_report33_2.Rows.Add(xRowValues_Report33_2)
 
             ' *****************************************************************
             ' ** Listenvariablen
@@ -446,7 +446,7 @@ Public Class TorveTro_00022
                     Dim myProduktobjekt As String = xSL_Daten(myKey)
 
                     ' ** Flurstück des Lieferanten
-                    Dim xbwID As Integer = myKey_kontakt
+                    Dim xFlurstueckId_Lieferant As Integer = myKey_kontakt
                     Dim myLieferantObjekt As String = xSL(myKey_kontakt)
                     Dim myLfFid As String = String.Empty
                     Dim myLfFlaecheLf As Double = 0
@@ -627,257 +627,257 @@ Public Class TorveTro_00022
 
                     ' A fresh array is built for each pair, so no value carries over from the
                     ' previous row.
-                    Dim xObjek2(xDT_report33.Columns.Count - 1) As Object
+                    Dim xRowValues_Report33(xDT_report33.Columns.Count - 1) As Object
 
                     With xDT_report33
 
-                        Dim myColIndex As String = String.Empty
-                        Dim myRowIndex As Object = Nothing
+                        Dim myColumnName As String = String.Empty
+                        Dim myCellValue As Object = Nothing
 
 
-                        myColIndex = "fkbga"
-                        myRowIndex = myFkBga
+                        myColumnName = "fkbga"
+                        myCellValue = myFkBga
                         ' Every column in this block is written only if the schema has it; missing
                         ' columns are skipped.
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
 
-                        myColIndex = "bga"
-                        myRowIndex = myBgaCode
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "bga"
+                        myCellValue = myBgaCode
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
 
-                        myColIndex = "referenzpreis"
-                        myRowIndex = xReferenzPreis
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "referenzpreis"
+                        myCellValue = xReferenzPreis
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "referenztmanteil"
-                        myRowIndex = xReferenzTm
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
-
-
-                        myColIndex = "fkproduktobjekt"
-                        myRowIndex = myProduktkey
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
-
-                        myColIndex = "produktobjekt"
-                        myRowIndex = myProduktobjekt
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
-
-                        myColIndex = "idempfaenger"
-                        myRowIndex = myId_kontakt
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
-
-                        myColIndex = "em_nachname"
-                        myRowIndex = myName
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
-
-                        myColIndex = "em_vorname"
-                        myRowIndex = myVorname
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
-
-                        myColIndex = "em_strasse"
-                        myRowIndex = myStrasse
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
-
-                        myColIndex = "em_hausnummer"
-                        myRowIndex = myHausnummer
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
-
-                        myColIndex = "em_plz"
-                        myRowIndex = myPlz
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
-
-                        myColIndex = "em_ort"
-                        myRowIndex = myOrt
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
-
-                        myColIndex = "em_kundennummer_mr"
-                        myRowIndex = myKundennummer_mr
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
-
-                        myColIndex = "em_kontonummer"
-                        myRowIndex = myBankKontonummer
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
-
-                        myColIndex = "em_blz"
-                        myRowIndex = myBankBlz
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "referenztmanteil"
+                        myCellValue = xReferenzTm
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
 
-                        myColIndex = "idlieferant"
-                        myRowIndex = myIdLieferant
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "fkproduktobjekt"
+                        myCellValue = myProduktkey
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "nachname"
-                        myRowIndex = myLieferName
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "produktobjekt"
+                        myCellValue = myProduktobjekt
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "vorname"
-                        myRowIndex = myLieferVorname
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "idempfaenger"
+                        myCellValue = myId_kontakt
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "strasse"
-                        myRowIndex = myLieferStrasse
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "em_nachname"
+                        myCellValue = myName
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "hausnummer"
-                        myRowIndex = myLieferHausnummer
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "em_vorname"
+                        myCellValue = myVorname
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "plz"
-                        myRowIndex = myLieferPlz
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "em_strasse"
+                        myCellValue = myStrasse
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "ort"
-                        myRowIndex = myLieferOrt
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "em_hausnummer"
+                        myCellValue = myHausnummer
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "kundennummer_mr"
-                        myRowIndex = myLieferKundennummerMr
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "em_plz"
+                        myCellValue = myPlz
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "kontonummer"
-                        myRowIndex = myLieferKonto
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "em_ort"
+                        myCellValue = myOrt
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "blz"
-                        myRowIndex = myLieferBlz
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "em_kundennummer_mr"
+                        myCellValue = myKundennummer_mr
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "fkflurstueck_lieferant"
-                        myRowIndex = xbwID
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "em_kontonummer"
+                        myCellValue = myBankKontonummer
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "lf_flurstueck"
-                        myRowIndex = myLieferantObjekt
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "em_blz"
+                        myCellValue = myBankBlz
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "lf_fid"
-                        myRowIndex = myLfFid
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
 
-                        myColIndex = "lf_flaechelf"
-                        myRowIndex = myLfFlaecheLf
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "idlieferant"
+                        myCellValue = myIdLieferant
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "pfkeinheit"
-                        myRowIndex = myPfkEinheit
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "nachname"
+                        myCellValue = myLieferName
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "einheitflaeche"
-                        myRowIndex = myEinheitFlaeche
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "vorname"
+                        myCellValue = myLieferVorname
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "sumfm"
-                        myRowIndex = myFM
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "strasse"
+                        myCellValue = myLieferStrasse
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "fkeinheit"
-                        myRowIndex = myFkEinheit
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "hausnummer"
+                        myCellValue = myLieferHausnummer
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "einheit"
-                        myRowIndex = myEinheit
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "plz"
+                        myCellValue = myLieferPlz
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "avgtmanteil"
-                        myRowIndex = myAvgTmAnteil
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "ort"
+                        myCellValue = myLieferOrt
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "pos_preis"
-                        myRowIndex = xBasisPreis
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "kundennummer_mr"
+                        myCellValue = myLieferKundennummerMr
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "pos_netto"
-                        myRowIndex = myPos_netto
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "kontonummer"
+                        myCellValue = myLieferKonto
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "em_steuernummer"
-                        myRowIndex = mySteuernummer
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "blz"
+                        myCellValue = myLieferBlz
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "em_ustidnr"
-                        myRowIndex = myUstIdNr
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "fkflurstueck_lieferant"
+                        myCellValue = xFlurstueckId_Lieferant
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "lf_steuernummer"
-                        myRowIndex = myLieferSteuerNummer
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "lf_flurstueck"
+                        myCellValue = myLieferantObjekt
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "lf_ustidnr"
-                        myRowIndex = myLieferUstIdNr
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "lf_fid"
+                        myCellValue = myLfFid
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "lf_pauschalierer"
-                        myRowIndex = myLieferUst_Pauschalierung
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "lf_flaechelf"
+                        myCellValue = myLfFlaecheLf
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "lf_kundennummer_intern"
-                        myRowIndex = myBewirtschafter
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "pfkeinheit"
+                        myCellValue = myPfkEinheit
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "pos_brutto"
-                        myRowIndex = myPos_brutto
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "einheitflaeche"
+                        myCellValue = myEinheitFlaeche
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "pos_mwst"
-                        myRowIndex = myPos_mwst
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "sumfm"
+                        myCellValue = myFM
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "mwstsatz"
-                        myRowIndex = myMwstsatz
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "fkeinheit"
+                        myCellValue = myFkEinheit
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "em_bankname"
-                        myRowIndex = myBankname
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "einheit"
+                        myCellValue = myEinheit
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "lf_bankname"
-                        myRowIndex = myLieferBankname
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "avgtmanteil"
+                        myCellValue = myAvgTmAnteil
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "em_firma"
-                        myRowIndex = myFirma
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "pos_preis"
+                        myCellValue = xBasisPreis
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "em_tel"
-                        myRowIndex = myTel
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "pos_netto"
+                        myCellValue = myPos_netto
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "em_fax"
-                        myRowIndex = myFax
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "em_steuernummer"
+                        myCellValue = mySteuernummer
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "em_email"
-                        myRowIndex = myEmail
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "em_ustidnr"
+                        myCellValue = myUstIdNr
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "em_laenderkuerzel"
-                        myRowIndex = myLaenderkuerzel
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "lf_steuernummer"
+                        myCellValue = myLieferSteuerNummer
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "lf_firma"
-                        myRowIndex = myLieferFirma
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "lf_ustidnr"
+                        myCellValue = myLieferUstIdNr
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "lf_laenderkuerzel"
-                        myRowIndex = myLieferLaenderkuerzel
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "lf_pauschalierer"
+                        myCellValue = myLieferUst_Pauschalierung
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "hasdefaultprice"
+                        myColumnName = "lf_kundennummer_intern"
+                        myCellValue = myBewirtschafter
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
+
+                        myColumnName = "pos_brutto"
+                        myCellValue = myPos_brutto
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
+
+                        myColumnName = "pos_mwst"
+                        myCellValue = myPos_mwst
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
+
+                        myColumnName = "mwstsatz"
+                        myCellValue = myMwstsatz
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
+
+                        myColumnName = "em_bankname"
+                        myCellValue = myBankname
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
+
+                        myColumnName = "lf_bankname"
+                        myCellValue = myLieferBankname
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
+
+                        myColumnName = "em_firma"
+                        myCellValue = myFirma
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
+
+                        myColumnName = "em_tel"
+                        myCellValue = myTel
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
+
+                        myColumnName = "em_fax"
+                        myCellValue = myFax
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
+
+                        myColumnName = "em_email"
+                        myCellValue = myEmail
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
+
+                        myColumnName = "em_laenderkuerzel"
+                        myCellValue = myLaenderkuerzel
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
+
+                        myColumnName = "lf_firma"
+                        myCellValue = myLieferFirma
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
+
+                        myColumnName = "lf_laenderkuerzel"
+                        myCellValue = myLieferLaenderkuerzel
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
+
+                        myColumnName = "hasdefaultprice"
                         ' -1 marks the unscaled reference price, and 0 marks a price scaled by dry
                         ' matter.
-                        myRowIndex = xIstPreisStanderd
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myCellValue = xIstPreisStanderd
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
-                        myColIndex = "ust_anmerkung"
-                        myRowIndex = xUst_Anmerkung
-                        If xDT_report33.Columns.Contains(myColIndex) Then xObjek2.SetValue(myRowIndex, xDT_report33.Columns(myColIndex).Ordinal)
+                        myColumnName = "ust_anmerkung"
+                        myCellValue = xUst_Anmerkung
+                        If xDT_report33.Columns.Contains(myColumnName) Then xRowValues_Report33.SetValue(myCellValue, xDT_report33.Columns(myColumnName).Ordinal)
 
                     End With
 
-                    xDT_report33.Rows.Add(xObjek2)
+                    xDT_report33.Rows.Add(xRowValues_Report33)
 
                 Next ' For Each myKey As String In xSL_Daten.Keys
             Next ' For Each myKey_kontakt As String In xSL.Keys

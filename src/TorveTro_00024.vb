@@ -54,7 +54,7 @@ Public Class TorveTro_00024
     ''' <summary>
     ''' Disposed die Form
     ''' </summary>
-    Private Sub TorveTro_00006_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub TorveTro_00024_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Try
 
             ' Mirrors the AddHandler calls made in Load.
@@ -69,7 +69,7 @@ Public Class TorveTro_00024
     ''' <summary>
     ''' Die Form wird geladen
     ''' </summary>
-    Private Sub TorveTro_00006_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub TorveTro_00024_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
 
             '#######################################

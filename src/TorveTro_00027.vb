@@ -63,7 +63,7 @@ Partial Public Class TorveTro_00027
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
         End Try
     End Sub
-    Private Sub TorveTro_00006_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub TorveTro_00027_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Try
             RemoveHandler ToolStripButton_Exit.Click, AddressOf Eventhandler_ToolStripButton_Exit_Click
             RemoveHandler ToolStripButton_ImportStarten.Click, AddressOf Eventhandler_ToolStripButton_ImportStarten_Click
@@ -71,7 +71,7 @@ Partial Public Class TorveTro_00027
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
         End Try
     End Sub
-    Private Sub TorveTro_00006_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub TorveTro_00027_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             If LoadFileToDgv(Me.DataGridView_Importdatei, True, True, Me.TextBox_ImportDateiname.Text, xImportRowZurodnungKey) = False Then
                 Me.Close()

@@ -75,7 +75,7 @@ Public Class TorveTro_00028
 		End Try
 	End Sub
 
-	Private Sub TorveTro_00006_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+	Private Sub TorveTro_00028_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
 		Try
 			RemoveHandler ToolStripButton_Exit.Click, AddressOf Eventhandler_ToolStripButton_Exit_Click
 			RemoveHandler ToolStripButton_ImportStarten.Click, AddressOf Eventhandler_ToolStripButton_ImportStarten_Click
@@ -84,7 +84,7 @@ Public Class TorveTro_00028
 		End Try
 	End Sub
 
-	Private Sub TorveTro_00006_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+	Private Sub TorveTro_00028_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
 		Try
 			If LoadFileToDgv(DataGridView_Importdatei, True, True, TextBox_ImportDateiname.Text, xImportRowZurodnungKey) = False Then
 				Me.Close()

@@ -80,7 +80,7 @@ Public Class TorveTro_00030
 
 #Region "EventHandler_Form ..."
 
-    Private Sub TorveTro_00018_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub TorveTro_00030_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Try
             RemoveHandler Me.ToolStripButton_Exit.Click, AddressOf Eventhandler_ToolStripButton_Exit_Click
 
@@ -89,7 +89,7 @@ Public Class TorveTro_00030
         End Try
     End Sub
 
-    Private Sub TorveTro_00018_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub TorveTro_00030_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             AddHandler Me.ToolStripButton_Exit.Click, AddressOf Eventhandler_ToolStripButton_Exit_Click
             '

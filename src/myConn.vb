@@ -430,16 +430,16 @@ Friend Class myConn
                             myColumnList.Add((1000 + myDataValueObject.DataColumnOrder).ToString, myDataValueObject.Key)
                         Else
                             'Suchen nach dem nächsten freien
-                            Dim myIsNotOrdered As Boolean = False
+                            Dim myFreeKeyFound As Boolean = False
                             Dim myIndex As Integer = 1000 + myDataValueObject.DataColumnOrder + 1
                             Do
                                 If myColumnList.ContainsKey(myIndex.ToString) = False Then
                                     myColumnList.Add(myIndex.ToString, myDataValueObject.Key)
-                                    myIsNotOrdered = True
+                                    myFreeKeyFound = True
                                 Else
                                     myIndex += 1
                                 End If
-                            Loop While myIsNotOrdered = False
+                            Loop While myFreeKeyFound = False
                         End If
                     Next
 
@@ -613,16 +613,16 @@ Friend Class myConn
                             myColumnList.Add((1000 + myDataValueObject.DataColumnOrder).ToString, myDataValueObject.Key)
                         Else
                             'Suchen nach dem nächsten freien
-                            Dim myIsNotOrdered As Boolean = False
+                            Dim myFreeKeyFound As Boolean = False
                             Dim myIndex As Integer = 1000 + myDataValueObject.DataColumnOrder + 1
                             Do
                                 If myColumnList.ContainsKey(myIndex.ToString) = False Then
                                     myColumnList.Add(myIndex.ToString, myDataValueObject.Key)
-                                    myIsNotOrdered = True
+                                    myFreeKeyFound = True
                                 Else
                                     myIndex += 1
                                 End If
-                            Loop While myIsNotOrdered = False
+                            Loop While myFreeKeyFound = False
                         End If
                     Next
                     'Aufbau der SQL-Code-Erweiterung mit entsprechender Sortierung. Lässt sich später leichter erweitern!

@@ -1092,7 +1092,7 @@ Namespace EVLAREL_Module
         ''' updated.
         ''' </summary>
         Friend Function GetGroup_Update_byID(ByVal yGroupId As String, ByVal yGroupName As String, ByVal yGroupType As String, ByVal yGroupRegion As String, ByVal yGroupAnmerkung As String) As Boolean
-            Dim mReturnColue As Boolean = False
+            Dim mReturnValue As Boolean = False
 
             Try
                 Dim xSql As String
@@ -1131,17 +1131,17 @@ Namespace EVLAREL_Module
                 Dim xRowCount As Long = Me.GetDataConnection_MDB.ExecuteNonQuery(xSql, False)
                 If (xRowCount = 1) Then
                     Me.GetDataConnection_MDB.ExecuteNonQuery("COMMIT TRANSACTION", False)
-                    mReturnColue = True
+                    mReturnValue = True
                 Else
                     MsgBox("Beim Ändern der Gruppe ist ein Fehler aufgetreten! Die Änderung wird nicht umgesetzt!", MsgBoxStyle.Exclamation, "Hinweis")
                     Me.GetDataConnection_MDB.ExecuteNonQuery("ROLLBACK TRANSACTION", False)
-                    mReturnColue = False
+                    mReturnValue = False
                 End If
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
             End Try
 
-            Return mReturnColue
+            Return mReturnValue
         End Function
         ''' <summary>
         ''' Replaces a group's memberships: all existing rows are deleted, then one row per farm key
@@ -1150,7 +1150,7 @@ Namespace EVLAREL_Module
         ''' leaves the group without members.
         ''' </summary>
         Friend Function GetGroup_Update_GroupHasFarm_byID(ByVal yGroupId As String, ByVal ySL_FarmKeys As SortedList(Of String, String)) As Boolean
-            Dim mReturnColue As Boolean = False
+            Dim mReturnValue As Boolean = False
 
             Try
                 Dim xRowCount As Long = 0
@@ -1171,17 +1171,17 @@ Namespace EVLAREL_Module
 
                 If (xRowCount = ySL_FarmKeys.Count) Then
                     Me.GetDataConnection_MDB.ExecuteNonQuery("COMMIT TRANSACTION", False)
-                    mReturnColue = True
+                    mReturnValue = True
                 Else
                     MsgBox("Beim Speichern der Mandantenzuordnung der Gruppe ist ein Fehler aufgetreten! Die Änderung wird nicht umgesetzt!", MsgBoxStyle.Exclamation, "Hinweis")
                     Me.GetDataConnection_MDB.ExecuteNonQuery("ROLLBACK TRANSACTION", False)
-                    mReturnColue = False
+                    mReturnValue = False
                 End If
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
             End Try
 
-            Return mReturnColue
+            Return mReturnValue
         End Function
         ''' <summary>
         ''' Either grid may be Nothing and is then skipped. A grid's farm-list schema is only built

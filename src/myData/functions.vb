@@ -1184,15 +1184,15 @@ Namespace myData
                         ' in which DataValueObjects enumerates them. Up to 100 columns fit under
                         ' one index before their keys run into the range of the next index.
                         Dim myIn As Integer = CType(DVO, DVO_Column).xDisplayIndex * 100
-                        Dim myRepeat As Boolean = False
+                        Dim myFreeKeyFound As Boolean = False
                         ' Probes upward from the base key until a free slot is found.
-                        Do Until myRepeat = True
+                        Do Until myFreeKeyFound = True
                             If Columns.ContainsKey(myIn.ToString.PadLeft(7, "0")) = True Then
-                                myRepeat = False
+                                myFreeKeyFound = False
                             Else
-                                myRepeat = True
+                                myFreeKeyFound = True
                             End If
-                            If myRepeat = False Then myIn += 1
+                            If myFreeKeyFound = False Then myIn += 1
                         Loop
                         Columns.Add(myIn.ToString.PadLeft(7, "0"), key)
                     End If
@@ -1203,7 +1203,7 @@ Namespace myData
                     Dim key_Col As String = Columns(keySort_Col)
                     ' Every key in Columns came from a DVO_Column, so this assignment holds.
                     Dim DVO_ As DVO_Column = DvsDef.DataValueObjects(key_Col)
-                    Dim toolAllocate As Object = New ControlTagObjekt(DVO_.DataType_GUI.FullName, DVO_.HelpingKey, DVO_.OwningTableKey, DVO_.Key)
+                    Dim xColumnTag As Object = New ControlTagObjekt(DVO_.DataType_GUI.FullName, DVO_.HelpingKey, DVO_.OwningTableKey, DVO_.Key)
                     Select Case DVO_.xDgvColumnType
                         Case "dgvcol_textbox"
                             ' --- Create new TexBoxColumn for DGV
@@ -1220,7 +1220,7 @@ Namespace myData
                                 .ReadOnly = DVO_.xReadOnly
                                 .SortMode = DVO_.xSortMode
                                 .AutoSizeMode = DVO_.xAutoSizeMode
-                                .Tag = toolAllocate
+                                .Tag = xColumnTag
                             End With
                             myDGV.Columns.Add(col)
                         Case "dgvcol_combobox"
@@ -1269,7 +1269,7 @@ Namespace myData
                                     ' unknown list name.
                                     MsgBox("Das Programm hat eine unbekannte Auswahlliste angefordert: " & DVO_.xDataSource_DT_Name & vbNewLine & "Dies kann zu Problemen führen.", MsgBoxStyle.Exclamation, "Hinweis")
                                 End If
-                                .Tag = toolAllocate
+                                .Tag = xColumnTag
                             End With
                             myDGV.Columns.Add(col)
                         Case "dgvcol_checkbox"
@@ -1291,7 +1291,7 @@ Namespace myData
                                 .TrueValue = "-1"
                                 .FalseValue = "0"
                                 .ThreeState = False
-                                .Tag = toolAllocate
+                                .Tag = xColumnTag
                             End With
                             myDGV.Columns.Add(col)
                         Case Else
