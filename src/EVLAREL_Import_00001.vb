@@ -38,7 +38,7 @@ Public Class EVLAREL_Import_00001
             Close()
             '
         Catch ex As Exception
-            MsgBox(ex.Message, 48, "Hinweis")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
         End Try
     End Sub
 
@@ -52,7 +52,7 @@ Public Class EVLAREL_Import_00001
             RemoveHandler ToolStripButton_ImportStarten.Click, AddressOf Eventhandler_ToolStripButton_ImportStarten_Click
             '
         Catch ex As Exception
-            MsgBox(ex.Message, 48, "Hinweis")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
         End Try
     End Sub
 
@@ -91,7 +91,7 @@ Public Class EVLAREL_Import_00001
             Next
             ' Each name is prefixed by a space and followed by a comma, so keys A and B give " A,
             ' B" after the trim.
-            strMyConstraints = strMyConstraints.TrimEnd(CType(",", Char))
+            strMyConstraints = strMyConstraints.TrimEnd(","c)
 
             'wegen Ampellogik so eingesetzt
             Label_Importhinweis_Dupli.Text = String.Empty
@@ -107,7 +107,7 @@ Public Class EVLAREL_Import_00001
             Aktion_Check_For_Valid_ImportStatus_SetGUI()
             '
         Catch ex As Exception
-            MsgBox(ex.Message, 48, "Hinweis")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
         End Try
     End Sub
 
@@ -137,7 +137,7 @@ Public Class EVLAREL_Import_00001
             End If
             '
         Catch ex As Exception
-            MsgBox(ex.Message, 48, "Hinweis")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
         End Try
     End Sub
 
@@ -234,7 +234,7 @@ Public Class EVLAREL_Import_00001
             End If
             '
         Catch ex As Exception
-            MsgBox(ex.Message, 48, "Hinweis")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
         End Try
     End Function
 
@@ -253,7 +253,7 @@ Public Class EVLAREL_Import_00001
             '
         Catch ex As Exception
             ' Fehler beim Datei-Import
-            MsgBox(ex.Message, 48, "Hinweis")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
         End Try
     End Sub
 
@@ -275,7 +275,7 @@ Public Class EVLAREL_Import_00001
             Aktion_Check_For_Valid_ImportStatus_SetGUI()
             '
         Catch ex As Exception
-            MsgBox(ex.Message, 48, "Hinweis")
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Hinweis")
         End Try
     End Sub
 End Class

@@ -345,12 +345,12 @@ Public Class TorveTro_00011
             If Me.CheckBox_Report_BEL_Transportbericht.Checked() = True Then
                 ' Report windows are modeless. Every click opens new instances, and several ticked
                 ' reports open side by side.
-                Dim yForm As New TORVETRO.TorveTro_00018(Me.myMandantNummer, Me.myDS_Data, Me.myDS_List, Me.mySqlParamColl, Me.myBeraterKey)
+                Dim yForm As New TorveTro_00018(Me.myMandantNummer, Me.myDS_Data, Me.myDS_List, Me.mySqlParamColl, Me.myBeraterKey)
                 yForm.Show()
             End If
 
             If Me.CheckBox_Report_BEL_Uebersicht_Produkt.Checked() = True Then
-                Dim yForm As New TORVETRO.TorveTro_00030(Me.myMandantNummer, Me.myDS_Data, Me.myDS_List, Me.mySqlParamColl, Me.myBeraterKey)
+                Dim yForm As New TorveTro_00030(Me.myMandantNummer, Me.myDS_Data, Me.myDS_List, Me.mySqlParamColl, Me.myBeraterKey)
                 yForm.Show()
             End If
 
@@ -387,14 +387,14 @@ Public Class TorveTro_00011
             If Me.CheckBox_Report_BEL_Lieferantenabrechnung.Checked() = True Then
                 ' The same AbrechnungsDetails_SortedList instance is passed to every billing
                 ' window opened by this click.
-                Dim yForm As New TORVETRO.TorveTro_00020(Me.myMandantNummer, Me.myDS_Data, Me.myDS_List, Me.mySqlParamColl, Me.myBeraterKey, AbrechnungsDetails_SortedList, _
+                Dim yForm As New TorveTro_00020(Me.myMandantNummer, Me.myDS_Data, Me.myDS_List, Me.mySqlParamColl, Me.myBeraterKey, AbrechnungsDetails_SortedList, _
                                                                Me.GetUSt_Rechnungsersteller_Ist_Gewerbebetrieb, Me.GetUSt_900001_regelsteuersatz, Me.GetUSt_900002_durchschnittssteuersatz, Me.GetUSt_900003_ermaessigtersteuersatz, Me.GetUSt_900004_forstguetersteuersatz)
                 yForm.Show()
             End If
 
             'BEL Abrechnung "Mitarbeiter"
             If Me.CheckBox_Abrechnung_Mitarbeiter.Checked() = True Then
-                Dim yForm As New TORVETRO.TorveTro_00021(Me.myMandantNummer, Me.myDS_Data, Me.myDS_List, Me.mySqlParamColl, Me.myBeraterKey, AbrechnungsDetails_SortedList, _
+                Dim yForm As New TorveTro_00021(Me.myMandantNummer, Me.myDS_Data, Me.myDS_List, Me.mySqlParamColl, Me.myBeraterKey, AbrechnungsDetails_SortedList, _
                                                                TorveTro_00021.RessourcenTyp.Mitarbeiter, _
                                                                Me.GetUSt_Rechnungsersteller_Ist_Gewerbebetrieb, Me.GetUSt_900001_regelsteuersatz, Me.GetUSt_900002_durchschnittssteuersatz, Me.GetUSt_900003_ermaessigtersteuersatz, Me.GetUSt_900004_forstguetersteuersatz)
                 yForm.Show()
@@ -402,7 +402,7 @@ Public Class TorveTro_00011
 
             'BEL Abrechnung "Maschinen"
             If Me.CheckBox_Abrechnung_Maschinen.Checked() = True Then
-                Dim yForm As New TORVETRO.TorveTro_00021(Me.myMandantNummer, Me.myDS_Data, Me.myDS_List, Me.mySqlParamColl, Me.myBeraterKey, AbrechnungsDetails_SortedList, _
+                Dim yForm As New TorveTro_00021(Me.myMandantNummer, Me.myDS_Data, Me.myDS_List, Me.mySqlParamColl, Me.myBeraterKey, AbrechnungsDetails_SortedList, _
                                                                TorveTro_00021.RessourcenTyp.Maschine, _
                                                                Me.GetUSt_Rechnungsersteller_Ist_Gewerbebetrieb, Me.GetUSt_900001_regelsteuersatz, Me.GetUSt_900002_durchschnittssteuersatz, Me.GetUSt_900003_ermaessigtersteuersatz, Me.GetUSt_900004_forstguetersteuersatz)
                 yForm.Show()

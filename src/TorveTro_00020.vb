@@ -856,7 +856,6 @@ Public Class TorveTro_00020
 
                     '
                     '*** MwSt.----------------------------------------------------------------------------------------------------
-                    '*** Bugfix 121 hinzugefügt
                     If xkontakt_ust_pauschalierer = "-1" And xProduktUst_beguenstigt = "-1" Then
                         ' The supplier flag decides first. Any supplier whose flag text is exactly
                         ' "-1" gets the average rate, whatever the product flag says. Only if it
@@ -874,7 +873,6 @@ Public Class TorveTro_00020
                         xMwStAnteil = GetUSt_900001_regelsteuersatz
                         xUmsatzsteuertyp = "Regelbesteuerung nach UStG"
                     End If
-                    '*** Ende_Bugfix 121
 
                     '
                     '*** NETTO (Gesamtsumme Preis * Menge)...
@@ -1205,7 +1203,6 @@ Public Class TorveTro_00020
                             .SetValue(lastColValue, xTableMaindata.Columns(lastColName).Ordinal)
                         End If
 
-                        '*** Bugfix 169
                         lastColName = "lf_pauschalierer"
                         lastColValue = xkontakt_ust_pauschalierer
                         ' An empty or missing pauschalierer text is written as "0", so the report
@@ -1218,7 +1215,6 @@ Public Class TorveTro_00020
                         If xTableMaindata.Columns.Contains(lastColName) Then
                             .SetValue(lastColValue, xTableMaindata.Columns(lastColName).Ordinal)
                         End If
-                        '*** Ende Bugfix 169
 
                         '*** Kundennummer intern
                         lastColName = "lf_kundennummer_intern"

@@ -470,9 +470,9 @@ Public Class TorveTro_00028
 			'Davon konnten LocalSatzzaehlerZugeordnet Datensätze importiert werden.
 			'Davon konnten LocalSatzzaehlerNichtZugeordnet Datensätze nicht importiert werden, weil sie bereits vorhanden sind.
 
-			LocalMessage = "Es wurden insgesamt " & LocalSatzzaehler & " Datensätze gelesen." & Chr(13) & Chr(10)
-			LocalMessage = LocalMessage & "Davon konnten " & LocalSatzzaehlerZugeordnet & " Datensätze importiert werden." & Chr(13) & Chr(10)
-			LocalMessage = LocalMessage & "Davon konnten " & LocalSatzzaehlerNichtZugeordnet & " Datensätze nicht importiert werden, weil sie bereits vorhanden sind." & Chr(13) & Chr(10)
+			LocalMessage = "Es wurden insgesamt " & LocalSatzzaehler & " Datensätze gelesen." & vbCrLf
+			LocalMessage = LocalMessage & "Davon konnten " & LocalSatzzaehlerZugeordnet & " Datensätze importiert werden." & vbCrLf
+			LocalMessage = LocalMessage & "Davon konnten " & LocalSatzzaehlerNichtZugeordnet & " Datensätze nicht importiert werden, weil sie bereits vorhanden sind." & vbCrLf
 
 			MsgBox(LocalMessage,MsgBoxStyle.Information, "Import agebschlossen")
 		Catch ex As Exception

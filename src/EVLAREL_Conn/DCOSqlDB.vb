@@ -93,7 +93,7 @@ Namespace EVLAREL_Conn
                     .Clear()
                     ' Keys are the running count padded to five digits ("00000", "00001", ...).
                     ' This keeps the SortedList in insertion order for up to 99999 entries.
-                    .Add(.Count.ToString.PadLeft(5, CType("0", Char)), _
+                    .Add(.Count.ToString.PadLeft(5, "0"c), _
                          New DataModelUpdateActionInventarZuStammdaten)
                 End With
             Catch ex As Exception

@@ -10,7 +10,7 @@ Namespace EVLAREL_KeyFigure
 Friend Class keyfigureAdapterGetValue_MeasuredValue_Template
     Inherits keyfigureAdapterGetValue
 
-    ' >> nur lesen: Vorbereitung PRAETA 16-21
+    ' >> nur lesen
     Friend Overloads Overrides ReadOnly Property GetAdapterTypeKey() As String
         Get
             Return vAdapterTypeKey
@@ -22,7 +22,7 @@ Friend Class keyfigureAdapterGetValue_MeasuredValue_Template
     ''' </summary>
     Friend Shared vAdapterTypeKey As String = "keyfigure_Adapter_GetValue_MesauredValue_Template"
 
-    ' >> nur lesen: Vorbereitung PRAETA 16-21
+    ' >> nur lesen
     Friend ReadOnly Property GetEntityKey() As String
         Get
             Return xEntityKey
@@ -30,7 +30,7 @@ Friend Class keyfigureAdapterGetValue_MeasuredValue_Template
     End Property
     Private xEntityKey As String
 
-    ' >> nur lesen: Vorbereitung PRAETA 16-21
+    ' >> nur lesen
     Friend ReadOnly Property GetParameterKey() As String
         Get
             Return xParameterKey
@@ -38,7 +38,7 @@ Friend Class keyfigureAdapterGetValue_MeasuredValue_Template
     End Property
     Private xParameterKey As String
 
-    ' >> nur lesen: Vorbereitung PRAETA 16-21
+    ' >> nur lesen
     Friend ReadOnly Property GetParameterKeyColumnName() As String
         Get
             Return xParameterKeyColumnName
@@ -46,7 +46,7 @@ Friend Class keyfigureAdapterGetValue_MeasuredValue_Template
     End Property
     Private xParameterKeyColumnName As String
 
-    ' >> nur lesen: Vorbereitung PRAETA 16-21
+    ' >> nur lesen
     Friend ReadOnly Property GetAggregationWerteVerrechnung() As String
         Get
             Return xAggregationWerteVerrechnung
@@ -54,7 +54,7 @@ Friend Class keyfigureAdapterGetValue_MeasuredValue_Template
     End Property
     Private xAggregationWerteVerrechnung As String
 
-    ' >> nur lesen: Vorbereitung PRAETA 16-21
+    ' >> nur lesen
     Friend ReadOnly Property GetKeyFigureConstraintList() As keyfigureConstraintList
         Get
             Return xKeyFigureConstraintList
@@ -62,7 +62,7 @@ Friend Class keyfigureAdapterGetValue_MeasuredValue_Template
     End Property
     Private xKeyFigureConstraintList As keyfigureConstraintList
 
-    ' >> nur lesen: Vorbereitung PRAETA 16-21
+    ' >> nur lesen
     Friend ReadOnly Property GetParameterCalculationFormula() As keyfigure_measured_DataRowCalculationFormula
         Get
             Return xParameterCalculationFormula
@@ -70,7 +70,7 @@ Friend Class keyfigureAdapterGetValue_MeasuredValue_Template
     End Property
     Private xParameterCalculationFormula As keyfigure_measured_DataRowCalculationFormula
 
-    ' >> nur lesen: Vorbereitung PRAETA 16-21
+    ' >> nur lesen
     Friend ReadOnly Property GetDataRowFunction() As keyfigure_measured_DataRowFunction
         Get
             Return xDataRowFunction
@@ -78,7 +78,7 @@ Friend Class keyfigureAdapterGetValue_MeasuredValue_Template
     End Property
     Private xDataRowFunction As keyfigure_measured_DataRowFunction
 
-    ' >> Konstruktor: Vorbereitung PRAETA 16-21
+    ' >> Konstruktor
     Public Sub New(ByVal yEntityKey As String, _
                    ByVal yParameterKey As String, _
                    ByVal yParameterKeyColumnName As String, _

@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Reflection
 
 ''' <summary>
-''' Issue 4: the CSV imports of weigh slips, contacts and machines, run from the main window on a
+''' The CSV imports of weigh slips, contacts and machines, run from the main window on a
 ''' farm opened through "Neue Maßnahme".
 ''' </summary>
 Public Class ImportTests
