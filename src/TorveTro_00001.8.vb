@@ -185,7 +185,7 @@ Partial Public Class TorveTro_00001
             ' Both tests always run, because And does not short-circuit. An empty restriction
             ' matches every number, so any 15-character number then passes. A Nothing number
             ' throws and is caught below, and nothing is created.
-            Dim myResult As Boolean = new_MandantenNr.StartsWith(old_MandantenEinschraenkung) And new_MandantenNr.Length = 15
+            Dim myResult As Boolean = new_MandantenNr.StartsWith(old_MandantenEinschraenkung) And new_MandantenNr.Length = TorveTro_data.myConst_MandantenSchluessel_Pflichtstellenzahl
 
             If myResult = True Then
                 myFolder_SourceListen = GetApplicationStartupPath & Path.DirectorySeparatorChar

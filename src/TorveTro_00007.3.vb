@@ -234,7 +234,7 @@ Partial Public Class TorveTro_00007
             ' Only the original restriction is checked as the prefix, not the text typed into the
             ' box, and the number must be exactly 15 characters. A cancelled InputBox returns an
             ' empty string and ends up here.
-            If myMandantenNummer.StartsWith(Me.old_MandantenEinschraenkung) And myMandantenNummer.Length = 15 Then
+            If myMandantenNummer.StartsWith(Me.old_MandantenEinschraenkung) And myMandantenNummer.Length = TorveTro_data.myConst_MandantenSchluessel_Pflichtstellenzahl Then
                 Me.xnew_MandantenNummer = myMandantenNummer
                 Me.TextBox_Paket_Mandantennummer.Text = myMandantenNummer
             Else

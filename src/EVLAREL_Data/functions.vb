@@ -314,7 +314,7 @@ Friend Class functions
                 End If
 
                 'Prüfen, ob Standardformat eingehalten wird
-                If myMandantNr.Length <> 15 Or Not myMandantNr.StartsWith("DE-") Then
+                If myMandantNr.Length <> EVLAREL_Basics.myMandant.myConst_MandantenSchluessel_Pflichtstellenzahl Or Not myMandantNr.StartsWith(EVLAREL_Basics.myMandant.myConst_MandantenSchluessel_Pflichtbeginn) Then
                     ' The number must be exactly 15 characters and start with "DE-", so twelve
                     ' characters follow the prefix, and they are not checked for digits.
                     ' "DE-12345" fails.

@@ -214,7 +214,7 @@ Namespace myData
                     If ShowErrorMessage = True Then MsgBox("Sie haben keine Berechtigung, den gewählten Mandanten zu bearbeiten! Vorgang abgebrochen.", MsgBoxStyle.Exclamation, "Achtung")
                     isEditable = False
                 End If
-                If (myMandantNr.Length <> 15) Or (myMandantNr.StartsWith("DE-") = False) Then
+                If (myMandantNr.Length <> TorveTro_data.myConst_MandantenSchluessel_Pflichtstellenzahl) Or (myMandantNr.StartsWith(TorveTro_data.myConst_MandantenSchluessel_Pflichtbeginn) = False) Then
                     If ShowErrorMessage = True Then MsgBox("Die Nummer des gewählten Mandanten entspricht nicht dem vorausgesetzten Format! Vorgang abgebrochen.", MsgBoxStyle.Exclamation, "Achtung")
                     isEditable = False
                 End If
