@@ -146,8 +146,8 @@ Namespace EVLAREL_KeyFigure
 
                 'Quellwerte OK...
                 'Parameter prüfen...
-                If (CInt(xAnschaffungsdatum_jjjjmmtt_txt.Length) >= 8 And _
-                    CInt(yBewertungsDatum.Length) >= 8) Then
+                If (xAnschaffungsdatum_jjjjmmtt_txt.Length >= 8 And _
+                    yBewertungsDatum.Length >= 8) Then
 
                     ' Both dates need at least eight characters as yyyymmdd; anything after the
                     ' eighth is ignored. "20230415" becomes "15.04.2023".
@@ -160,10 +160,7 @@ Namespace EVLAREL_KeyFigure
                                               yBewertungsDatum.Substring(0, 4)
 
                     'Konvertierungsfunktionen testen...
-                    xAnschaffungsdatum = Now
-                    ' TryParseExact overwrites these placeholders; it reads the dd.MM.yyyy text
-                    ' independent of the current culture.
-                    xBewertungsEnddatum = Now
+                    ' TryParseExact reads the dd.MM.yyyy text independent of the current culture.
 
                     'Anschaffungsdatum prüfen...
                     If Not DateTime.TryParseExact(xAnschaffungsdatum_txt, "dd.MM.yyyy", System.Globalization.CultureInfo.InvariantCulture, System.Globalization.DateTimeStyles.None, xAnschaffungsdatum) Then
