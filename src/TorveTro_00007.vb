@@ -2,7 +2,6 @@ Imports System.IO.Directory
 Imports System.IO.File
 Imports System.Data.OleDb
 Imports System.Security.Cryptography
-Imports myConn = TorveTro.Zugriff_Datenbank.Conn
 Imports SQL = TorveTro.TalviRio_SQL
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
@@ -93,8 +92,7 @@ Partial Public Class TorveTro_00007
     Friend WithEvents TextBox_Paket_MassnahmeId As System.Windows.Forms.TextBox
 
     ''' <summary>
-    ''' Connection type taken through the myConn alias; the alias must keep pointing at the
-    ''' namespace that holds DCO_access_mdb.
+    ''' The MDB connection, myConn.DCO_access_mdb.
     ''' </summary>
     Private xMdbConn As myConn.DCO_access_mdb
     ''' <summary>
