@@ -344,9 +344,10 @@ Public Class TorveTro_00018
                                     Dim myMh_Beginn As Double = -1
                                     Dim myMh_Ende As Double = -1
                                     If Double.TryParse(xRow("mh_beginn").ToString, myMh_Beginn) And _
-                                        Double.TryParse(xRow("mh_ende").ToString, myMh_Ende) Then
+                                        Double.TryParse(xRow("mh_ende").ToString, myMh_Ende) And myMh_Beginn > 0 And myMh_Ende > 0 Then
                                         ' The operating hours add up as end minus start per
-                                        ' record. Example: 1250.0 to 1262.5 adds 12.5.
+                                        ' record. Example: 1250.0 to 1262.5 adds 12.5. A missing
+                                        ' reading is stored as 0 and adds nothing.
                                         mySum_Tankliste_MHBetrieb += myMh_Ende - myMh_Beginn
                                     End If
                                 End If

@@ -779,8 +779,6 @@ Friend Class TorveTro_00021
                     End Select
 
 
-                    Dim produktPosJahr As Integer = 0, produktPosMonat As Integer = 0, produktPosTag As Integer = 0, produktPosDatum As Date = Nothing, produktPosUmfang As Double = 0
-
                     ' Every position is billed in hours.
                     Dim produktPosFkEinheit As Integer = 6, produktPosEinheit As String = "h"
 
@@ -790,6 +788,9 @@ Friend Class TorveTro_00021
 
                     ' Einsätze der Ressource für das Produkt
                     For Each einsatzRow As DataRow In bga_daten_ohne_kalkulation_Tab.Select(rechnungssteller_tabId_Produktion & "='" & xRessource & "' AND fkprodukt='" & xProduktId & "'")
+                        ' Date and hours start empty for each use, so a use without them is not
+                        ' billed with the previous one's.
+                        Dim produktPosJahr As Integer = 0, produktPosMonat As Integer = 0, produktPosTag As Integer = 0, produktPosDatum As Date = Nothing, produktPosUmfang As Double = 0
 
                         If einsatzRow.IsNull("datum") = False Then
                             Dim einsatzDatum As DateTime = Nothing
@@ -828,8 +829,8 @@ Friend Class TorveTro_00021
                             Case RessourcenTyp.Maschine
                                 ' Machine hours are the difference between the operating-hour
                                 ' counter readings. Example: mh_beginn 1234.5 and mh_ende 1242.0
-                                ' give 7.5 h. A missing end reading leaves mhEnde at 0, the result
-                                ' is negative, and the row is dropped.
+                                ' give 7.5 h. A missing reading is stored as 0, and then no hours
+                                ' are computed and the row is dropped.
                                 Dim mhBeginn As Double = 0, mhEnde As Double = 0
                                 If einsatzRow.IsNull("mh_beginn") = False Then
                                     Dim wertBeginn As Double = 0
@@ -839,7 +840,7 @@ Friend Class TorveTro_00021
                                     Dim wertEnde As Double = 0
                                     If Double.TryParse(einsatzRow("mh_ende").ToString, wertEnde) Then mhEnde = wertEnde
                                 End If
-                                If mhEnde >= 0 And mhEnde >= 0 Then
+                                If mhBeginn > 0 And mhEnde > 0 Then
                                     produktPosUmfang = mhEnde - mhBeginn
                                 End If
                             Case Else

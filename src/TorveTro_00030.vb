@@ -417,9 +417,9 @@ Public Class TorveTro_00030
                                 Dim mhEndstand As Double = -1
 
                                 ' And evaluates both TryParse calls, and the hours are added only
-                                ' if both readings parse. Example: mh_beginn 1195.0 and mh_ende
-                                ' 1203.5 add 8.5 hours.
-                                If Double.TryParse(rsRow.Item("mh_beginn").ToString, mhAnfangsstand) And Double.TryParse(rsRow.Item("mh_ende").ToString, mhEndstand) Then
+                                ' if both readings parse and neither is the 0 of a missing reading.
+                                ' Example: mh_beginn 1195.0 and mh_ende 1203.5 add 8.5 hours.
+                                If Double.TryParse(rsRow.Item("mh_beginn").ToString, mhAnfangsstand) And Double.TryParse(rsRow.Item("mh_ende").ToString, mhEndstand) And mhAnfangsstand > 0 And mhEndstand > 0 Then
                                     ' nur, wenn beide Werte fehlerfrei ermittelt worden sind ...
                                     myTotalMH += (mhEndstand - mhAnfangsstand)
                                 End If

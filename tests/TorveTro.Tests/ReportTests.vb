@@ -195,6 +195,25 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub AUseWithoutTimesOrACounterReadingIsLeftOutOfBillsAndTransportReports()
+        RunReports(Sub(s)
+                       s.CheckBox_Abrechnung_Mitarbeiter.Checked = True
+                       s.CheckBox_Abrechnung_Maschinen.Checked = True
+                       s.CheckBox_Report_BEL_Transportbericht.Checked = True
+                       s.CheckBox_Report_BEL_Uebersicht_Produkt.Checked = True
+                   End Sub,
+                   Sub(f, m)
+                       Assert.Equal(2, f.OfType(Of TorveTro_00021).Count())
+                       For Each xBill As Form In f.OfType(Of TorveTro_00021)
+                           Assert.Equal(1, Report(xBill, "DataTableReport45").Rows.Count)
+                       Next
+                       CheckTransport(f.Where(Function(x) TypeOf x IsNot TorveTro_00021).ToList(), 1.2)
+                   End Sub,
+                   yFarm:=Farm.Replace("<ergaenzungsdaten>", "<maschineneinsatz><id>2</id><fkfahrzeug>1</fkfahrzeug><fkmitarbeiter>1</fkmitarbeiter><mh_ende>120</mh_ende><fkprodukt>1</fkprodukt></maschineneinsatz>" &
+                                       "<maschineneinsatz><id>3</id><fkfahrzeug>1</fkfahrzeug><fkmitarbeiter>1</fkmitarbeiter><mh_beginn>130</mh_beginn><fkprodukt>1</fkprodukt></maschineneinsatz><ergaenzungsdaten>"))
+    End Sub
+
+    <Fact>
     Public Sub ServiceBillOfACommercialFarmUsesTheStandardRateAndItsDefaultWithoutOverride()
         RunReports(Sub(s) s.CheckBox_Abrechnung_Mitarbeiter.Checked = True,
                    Sub(f, m)
