@@ -219,8 +219,9 @@ Partial Class TorveTro_00017
     Private Sub Eventhandler_ToolStripButton_Beraterdaten_Uebernehmen_MDB_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim SQL_String As String
         Try
-            ' The old row is removed first so the insert below can reuse the same id. The two
-            ' statements run one after the other, and nothing in this method ties them together.
+            ' The old row is removed first so the insert below can reuse the same id. Both run in
+            ' one transaction, which is committed only when the insert wrote its row.
+            Me.myMdbConn.ExecuteNonQuery("BEGIN TRANSACTION", False)
             SQL_String = "DELETE FROM list_berater WHERE id='" + Replace(DialogBeraterNummer, "'", "''") + "';"
             Me.myMdbConn.ExecuteNonQuery(SQL_String, False)
 
@@ -242,7 +243,11 @@ Partial Class TorveTro_00017
             SQL_String += "," + myCoalesce(Me.TextBox_Ort.Text, "NULL")
             SQL_String += "," + myCoalesce(Me.TextBox_Nachricht.Text, "NULL")
             SQL_String += ");"
-            Me.myMdbConn.ExecuteNonQuery(SQL_String, False)
+            If Me.myMdbConn.ExecuteNonQuery(SQL_String, False) = 1 Then
+                Me.myMdbConn.ExecuteNonQuery("COMMIT TRANSACTION", False)
+            Else
+                Me.myMdbConn.ExecuteNonQuery("ROLLBACK TRANSACTION", False)
+            End If
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.ApplicationModal + MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Hinweis")
