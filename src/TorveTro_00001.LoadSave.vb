@@ -8,9 +8,8 @@ Partial Public Class TorveTro_00001
 
 #Region "Subs für Laden und Speichern der Produktiv-Nutzdaten"
     ''' <summary>
-    ''' Loads one measure from the Access database. myDS_Data is emptied and rebuilt before the
-    ''' dialog opens, so if the dialog is cancelled the method returns with empty tables while the
-    ''' form still shows the previous values.
+    ''' Loads one measure from the Access database. myDS_Data is emptied and rebuilt only once the
+    ''' dialog is confirmed, so a cancelled dialog leaves the loaded data and the form as they are.
     ''' </summary>
     Private Sub LoadData_byMDBFile()
         Try
@@ -18,25 +17,9 @@ Partial Public Class TorveTro_00001
             Dim locDialog_LoadData As TorveTro_00007
             Dim locMandantNummer As String
 
-            '--- DataSets Löschen und initialisieren
-            With myDS_Data
-                ' Clearing first keeps tables of a previously loaded measure from mixing with the
-                ' new one. DataSetName becomes the root element name when the dataset is written
-                ' as XML.
-                .Tables.Clear()
-                .DataSetName = "LfLBEL"
-            End With
-
-            LoadData_DataSet_CreateDataTables_BEL(myDS_Data,
-                                                  mySL_DataDefinition,
-                                                  True,
-                                                  True,
-                                                  True)
-
             locdb = Nothing
             ' TypeOf is also False when myDataConn_MDB is Nothing. Then only the message is shown,
-            ' but execution still reaches LoadGUI_AfterLoadingData, which fills the form from the
-            ' tables just emptied above.
+            ' and the loaded data and the form stay as they are.
             If TypeOf myDataConn_MDB Is DCO_access_mdb Then
 
                 locdb = CType(myDataConn_MDB, DCO_access_mdb)
@@ -59,6 +42,21 @@ Partial Public Class TorveTro_00001
                     myMandantNummer = locDialog_LoadData.DialogMandantenNummer
                     myErntemassnahme_ID = locDialog_LoadData.DialogMassnahmenId
 
+                    '--- DataSets Löschen und initialisieren
+                    With myDS_Data
+                        ' Clearing first keeps tables of a previously loaded measure from mixing with the
+                        ' new one. DataSetName becomes the root element name when the dataset is written
+                        ' as XML.
+                        .Tables.Clear()
+                        .DataSetName = "LfLBEL"
+                    End With
+
+                    LoadData_DataSet_CreateDataTables_BEL(myDS_Data,
+                                                          mySL_DataDefinition,
+                                                          True,
+                                                          True,
+                                                          True)
+
                     locdb.LoadFarm(myDS_Data, myMandantNummer, myErntemassnahme_ID)
                 Else
                     Exit Sub
@@ -72,6 +70,7 @@ Partial Public Class TorveTro_00001
                 MsgBox("Laden der Mandantenverwaltung nicht möglich. Keine Aktion. Es ist leider gerade keine Datenverbindung zur MDB-Datenbank verfügbar.",
                    MsgBoxStyle.Information,
                    "Hinweis")
+                Exit Sub
             End If
 
             LoadGUI_AfterLoadingData()
